@@ -45,7 +45,7 @@ Public Class frmMain
     End Sub
 
     Private Sub cmdDial_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDial.Click
-
+        dialcall()
     End Sub
 
     ''' <summary>
