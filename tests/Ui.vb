@@ -67,6 +67,13 @@ Public Module Ui
         p.WaitForExit()
     End Sub
 
+    Public Function WindowExists(ByVal title As String) As Boolean
+        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name """ & title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim strOut As String = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return strOut.Trim() <> ""
+    End Function
+
     Public Function ReadAll(ByVal file As String) As String
         If Not IO.File.Exists(file) Then Return ""
         Using s As New FileStream(file, FileMode.Open, FileAccess.Read, FileShare.ReadWrite), r As New StreamReader(s)
