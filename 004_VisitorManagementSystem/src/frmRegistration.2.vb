@@ -6,7 +6,7 @@ Imports RENRITRO.ControlLibrary
 Partial Public Class frmRegistration
     Inherits VisitorManagementSystem.BaseForm
 
-    Dim objCommon As clsCommonLib
+    Dim objCommon As New clsCommonLib
     Public ForContractEmp As Boolean
     'Variables used for capturing image
     Private iDevice As Integer
@@ -43,7 +43,7 @@ Partial Public Class frmRegistration
 
 
     End Sub
-    Private Sub frmRegistration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmRegistration_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Matches Ctrl alone; Ctrl+Shift+A does not switch modes. Only this handler sets the flag,
         ' and it never sets it back to False, so later first-name searches stay in appointment
         ' mode.
@@ -52,7 +52,7 @@ Partial Public Class frmRegistration
         End If
     End Sub
 
-    Private Sub frmRegistration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmRegistration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Requires cmbCategory to hold at least one item, or setting index 0 throws.
         cmbCategory.SelectedIndex = 0
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(243, Byte), Integer), CType(CType(252, Byte), Integer))
@@ -281,7 +281,23 @@ Partial Public Class frmRegistration
         setEmployeeDetails()
     End Sub
 
-    Private Sub cmbPurpose_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmbPurpose_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmbPurpose.SelectedIndexChanged
+        ' OTHER asks for the purpose in words, saved as OTHERPURPOSEOFVISIT.
+        txtSpecifyPurpose.Visible = (cmbPurpose.Text = "OTHER")
+        lblSpecification.Visible = txtSpecifyPurpose.Visible
+    End Sub
+
+    ''' <summary>
+    ''' Registers a period-based visitor: a new registration with ForContractEmp set, as the menu's
+    ''' Visit Details opens one with it cleared.
+    ''' </summary>
+    Private Sub btnPeriodBase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPeriodBase.Click
+        Me.Hide()
+        Dim f As New frmRegistration
+        f.ForContractEmp = True
+        f.ShowDialog()
+        f = Nothing
+        Me.Show()
     End Sub
 
     Private Sub cmbCompany_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -56,7 +56,7 @@ Partial Public Class frmRegistration
     Dim IsVisitorExist As Boolean
     Dim blnFromAppointment As Boolean
 
-    Dim Client As ClientClass
+    Dim Client As New ClientClass
 
 #Region "Save_Button_Click"
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click

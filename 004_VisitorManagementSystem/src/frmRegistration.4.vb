@@ -20,9 +20,9 @@ Partial Public Class frmRegistration
             ' The floor column is FLOOR on Oracle and BLDGFLOOR on MSSQL, so each database needs
             ' its own query.
             Select Case g_DbType
-                Case DatabaseType.Oracle
+                Case DBTypeEnum.Oracle
                     strSQL = "select CARDNUMBER from CARDMST where issued = 'N' AND LOCATIONID = '" & g_LocationId & "' AND COMPANYID ='" & cmbCompany.SelectedItem.col2.ToString & "' AND DEPARTMENTID = '" & cmbDepartment.SelectedItem.col2.ToString & "' AND FLOOR = '" & Replace(cmbFloor.Text, "'", "''") & "' "
-                Case DatabaseType.MSSQL
+                Case DBTypeEnum.MSSQL
                     strSQL = "select CARDNUMBER from CARDMST where issued = 'N' AND LOCATIONID = '" & g_LocationId & "' AND COMPANYID ='" & cmbCompany.SelectedItem.col2.ToString & "' AND DEPARTMENTID = '" & cmbDepartment.SelectedItem.col2.ToString & "' AND BLDGFLOOR = '" & Replace(cmbFloor.Text, "'", "''") & "' "
             End Select
             objDS = objCon.DataAdapter(CommandType.Text, strSQL, "CARD")
@@ -322,7 +322,7 @@ Partial Public Class frmRegistration
             CurrentDate = CType(objCommon.GetDatabaseDate(), Date).ToShortDateString
             ' The date range checks run only on Oracle. The MSSQL branch checks nothing.
             Select Case g_DbType
-                Case DatabaseType.Oracle
+                Case DBTypeEnum.Oracle
                     If FromDate < CurrentDate Then
                         objCommon.ShowErrorMessage("From Date should be greater than or equal to " & CurrentDate.ToString("dd MMM yyyy"))
                         DtpTo.Focus()
@@ -335,7 +335,7 @@ Partial Public Class frmRegistration
                         blnValidateForm = False
                         Exit Sub
                     End If
-                Case DatabaseType.MSSQL
+                Case DBTypeEnum.MSSQL
 
             End Select
         End If
@@ -360,11 +360,11 @@ Partial Public Class frmRegistration
         Try
             sPKCode = Replace(sPKCode, "'", "''")
             Select Case g_DbType
-                Case DatabaseType.Oracle
+                Case DBTypeEnum.Oracle
                     ' There is one counter row per code per calendar year, so the count starts
                     ' again in a new year.
                     strSQL = "Select * FROM sequenceidmastersim WHERE SIMCode_PK='" + sPKCode + "' AND SIMYEAR_PK=TO_CHAR(SYSDATE, 'YYYY')"
-                Case DatabaseType.MSSQL
+                Case DBTypeEnum.MSSQL
                     strSQL = "Select * FROM sequenceidmastersim WHERE SIMCode_PK='" + sPKCode + "' AND SIMYEAR_PK=Year(current_date())"
             End Select
 
@@ -385,9 +385,9 @@ Partial Public Class frmRegistration
                 strSuffix = objDS.Tables("SeqID").Rows(0)("SIMSuffix").ToString()
                 strGenID = strPrefix + strMaxValue + strSuffix
                 Select Case g_DbType
-                    Case DatabaseType.Oracle
+                    Case DBTypeEnum.Oracle
                         strSQL = "Update sequenceidmastersim SET SIMCurrentVal = '" + strMaxValue + "' WHERE OrgCode = '0001' AND SIMCode_PK = '" + sPKCode + "' AND SIMYEAR_PK=TO_CHAR(SYSDATE, 'YYYY')"
-                    Case DatabaseType.MSSQL
+                    Case DBTypeEnum.MSSQL
                         strSQL = "Update sequenceidmastersim SET SIMCurrentVal = '" + strMaxValue + "' WHERE OrgCode = '0001' AND SIMCode_PK = '" + sPKCode + "' AND SIMYEAR_PK=Year(current_date())"
                 End Select
 
@@ -395,20 +395,20 @@ Partial Public Class frmRegistration
             Else
                 strMaxValue = "0"
                 Select Case g_DbType
-                    Case DatabaseType.Oracle
+                    Case DBTypeEnum.Oracle
                         ' SIMPREFIX is set to the year, so IDs from a row created here begin with
                         ' the four-digit year.
                         strSQL = "Insert Into sequenceidmastersim (OrgCode,SIMCode_PK,SIMLongDesc,SIMPREFIX,SIMCurrentVal,SIMYEAR_PK) Values ('0001','" + sPKCode + "','" + sPKCode + "',TO_CHAR(SYSDATE, 'YYYY'),'" + strMaxValue + "',TO_CHAR(SYSDATE, 'YYYY'))"
-                    Case DatabaseType.MSSQL
+                    Case DBTypeEnum.MSSQL
                         strSQL = "Insert Into sequenceidmastersim (OrgCode,SIMCode_PK,SIMLongDesc,SIMPREFIX,SIMCurrentVal,SIMYEAR_PK) Values ('0001','" + sPKCode + "','" + sPKCode + "',Year(current_date()),'" + strMaxValue + "',Year(current_date()))"
                 End Select
 
                 objCon.ExecuteNonQuery(CommandType.Text, strSQL)
 
                 Select Case g_DbType
-                    Case DatabaseType.Oracle
+                    Case DBTypeEnum.Oracle
                         strSQL = "Select * FROM sequenceidmastersim WHERE SIMCode_PK='" + sPKCode + "' AND SIMYEAR_PK=TO_CHAR(SYSDATE, 'YYYY')"
-                    Case DatabaseType.MSSQL
+                    Case DBTypeEnum.MSSQL
                         strSQL = "Select * FROM sequenceidmastersim WHERE SIMCode_PK='" + sPKCode + "' AND SIMYEAR_PK=Year(current_date())"
                 End Select
 
@@ -425,9 +425,9 @@ Partial Public Class frmRegistration
                     strSuffix = objDS.Tables("SeqID").Rows(0)("SIMSuffix").ToString()
                     strGenID = strPrefix + strMaxValue + strSuffix
                     Select Case g_DbType
-                        Case DatabaseType.Oracle
+                        Case DBTypeEnum.Oracle
                             strSQL = "Update sequenceidmastersim SET SIMCurrentVal = '" + strMaxValue + "' WHERE OrgCode = '0001' AND SIMCode_PK = '" + sPKCode + "' AND SIMYEAR_PK=TO_CHAR(SYSDATE, 'YYYY')"
-                        Case DatabaseType.MSSQL
+                        Case DBTypeEnum.MSSQL
                             strSQL = "Update sequenceidmastersim SET SIMCurrentVal = '" + strMaxValue + "' WHERE OrgCode = '0001' AND SIMCode_PK = '" + sPKCode + "' AND SIMYEAR_PK=Year(current_date())"
 
                     End Select
@@ -472,11 +472,11 @@ Partial Public Class frmRegistration
         Try
 
             Select Case g_DbType
-                Case DatabaseType.Oracle
+                Case DBTypeEnum.Oracle
                     ' Dates are compared without their time part, so the numbering restarts each
                     ' day.
                     strSQL = "Select max(SrNO)AS maxSRNO FROM VISITDETAILS WHERE trunc(VISITDATE) = trunc(SYSDATE)"
-                Case DatabaseType.MSSQL
+                Case DBTypeEnum.MSSQL
                     strSQL = "Select MAX(SrNO) AS maxSRNO FROM VISITDETAILS WHERE date_format(VISITDATE,'%d/%m/%y')=date_format(SYSDATE(),'%d/%m/%y')"
 
             End Select
@@ -525,9 +525,9 @@ Partial Public Class frmRegistration
 
         Try
             Select Case g_DbType
-                Case DatabaseType.Oracle
+                Case DBTypeEnum.Oracle
                     strSQL = "select ALLOWSECTOADDAPPOINMENTS, CANADDAPPOINMENTS, COMPANYID, DEPARTMENTID,EMPCELLNO, EMPEMAIL, EMPLOYEEID, EMPLOYEENAME, EXTENSION, FLOOR, LOCATIONID, SELFEMAILNOTIFICATION, SELFSMSNOTIFICATION, SENDEMAILBEFOREDAYS, SENDSMSBEFOREMINUTES, WORKINGSTATUS  from EMPLOYEEMST where EMPLOYEEID = '" & Replace(strEmployeeId, "'", "''") & "' "
-                Case DatabaseType.MSSQL
+                Case DBTypeEnum.MSSQL
                     ' BLDGFLOOR is aliased to FLOOR so the row is read the same way for both
                     ' databases.
                     strSQL = "select ALLOWSECTOADDAPPOINMENTS, CANADDAPPOINMENTS, COMPANYID, DEPARTMENTID,EMPCELLNO, EMPEMAIL, EMPLOYEEID, EMPLOYEENAME, EXTENSION, BLDGFLOOR as FLOOR, LOCATIONID, SELFEMAILNOTIFICATION, SELFSMSNOTIFICATION, SENDEMAILBEFOREDAYS, SENDSMSBEFOREMINUTES, WORKINGSTATUS  from EMPLOYEEMST where EMPLOYEEID = '" & Replace(strEmployeeId, "'", "''") & "' "

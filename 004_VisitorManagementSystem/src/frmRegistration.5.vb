@@ -37,11 +37,11 @@ Partial Public Class frmRegistration
             Dim strVisitorIdText As String = SqlText(Convert.ToString(strVisitorId))
 
             Select Case modCommon.g_DbType
-                Case DBTYPE.ORACLE 'oracle
+                Case DBTypeEnum.Oracle 'oracle
                     ' Only the row or rows with the latest visit date are returned; if two visits
                     ' share that date, only Rows(0) below is shown.
                     strSQL = "select * from   visitor where visitorid = '" & strVisitorIdText & "' and visitdate = (select  max(visitdate) from visitor where visitorid = '" & strVisitorIdText & "')"
-                Case DBTYPE.MYSQL 'mysql
+                Case DBTypeEnum.MySQL 'mysql
                     ' BLDGFLOOR is aliased as FLOOR so that the FLOOR column read below has the
                     ' same name on both databases.
                     strSQL = "SELECT VD.COMPANYID, VD.LOCATIONID, VD.VISITDATE, VD.SRNO, VD. " + _
@@ -195,7 +195,7 @@ Partial Public Class frmRegistration
 
                 If Not dsVisit.Tables("VisitDetails").Rows(0).Item("WHOMTOSEEEMPID").Equals(DBNull.Value) Then
                     Select Case modCommon.g_DbType
-                        Case DBTYPE.ORACLE 'oracle
+                        Case DBTypeEnum.Oracle 'oracle
                             strSQL = "select ALLOWSECTOADDAPPOINMENTS, " & _
                                         "CANADDAPPOINMENTS, COMPANYID, DEPARTMENTID," & _
                                         "EMPCELLNO, EMPEMAIL, EMPLOYEEID, EMPLOYEENAME, " & _
@@ -203,7 +203,7 @@ Partial Public Class frmRegistration
                                         "SELFEMAILNOTIFICATION, SELFSMSNOTIFICATION, " & _
                                         "SENDEMAILBEFOREDAYS, SENDSMSBEFOREMINUTES, WORKINGSTATUS " & _
                                         " from employeemst where EMPLOYEEID = '" & SqlText(dsVisit.Tables("VisitDetails").Rows(0).Item("WHOMTOSEEEMPID").ToString()) & "' "
-                        Case DBTYPE.MYSQL
+                        Case DBTypeEnum.MySQL
                             ' The MySQL view stores the floor as BLDGFLOOR, and it is aliased so
                             ' that the FLOOR read below works for both databases.
                             strSQL = "select ALLOWSECTOADDAPPOINMENTS, " & _
@@ -251,7 +251,7 @@ Partial Public Class frmRegistration
                 strNoOfVisitors = "20"
             End If
             Select Case modCommon.g_DbType
-                Case DBTYPE.ORACLE
+                Case DBTypeEnum.Oracle
                     ' ForContractEmp chooses period-based ('P') visitors instead of daily ('D')
                     ' visitors.
                     If ForContractEmp Then
@@ -268,7 +268,7 @@ Partial Public Class frmRegistration
                                  " WHERE  (((UCASE(NAME)) like '%" & strName & "%')) AND DAILY_PERIODBASED = 'D'"
 
                     End If
-                Case DBTYPE.MYSQL 'MY SQL
+                Case DBTypeEnum.MySQL 'MY SQL
                     strSQL = "SELECT VM.VISITORID,NAME,COMPANYNAME,VISITORMOBILENUMBER,PHOTO,PHOTOPATH " & _
                              " FROM VISITORMST VM left join VISITORBIOMETRIC VB on VM.VISITORID=VB.VISITORID " & _
                              " " & _
@@ -536,7 +536,7 @@ Partial Public Class frmRegistration
             strVisitorName = SqlText(strVisitorName)
 
             Select Case modCommon.g_DbType
-                Case DBTYPE.ORACLE 'oracle
+                Case DBTypeEnum.Oracle 'oracle
 
                     ' Only today's appointments at the current location are returned, using the
                     ' database server's date. A null VISITORID becomes 'N' to mark a visitor who
@@ -549,7 +549,7 @@ Partial Public Class frmRegistration
                                     "WHERE  EMPAPP.EMPLOYEEID=EMP.EMPLOYEEID AND DEPTMST.DEPARTMENTID =  EMP.DEPARTMENTID AND EMPAPP.LOCATIONID='" & modCommon.g_LocationId & "' " & _
                                     "AND EMPAPP.APPDATE=TRUNC(SYSDATE)  AND UPPER(EMPAPP.VISITORNAME) LIKE '%" & strVisitorName & "%'"
 
-                Case DBTYPE.MYSQL 'mysql
+                Case DBTypeEnum.MySQL 'mysql
 
                     strSQL = "SELECT EMPAPP.APPID,EMPAPP.EMPLOYEEID,EMPAPP.COMPANYID EMPCOMPANYID," & _
                                     "EMPAPP.COMPANYNAME VISITORCOMPANY ,EMPAPP.VISITORNAME, " & _
@@ -596,7 +596,7 @@ Partial Public Class frmRegistration
         ' MySQL treats a backslash in a string literal as an escape, so it is doubled there.
         ' Oracle does not, so it is left as is. For example, O'Neil\ becomes O''Neil\\ on MySQL
         ' and O''Neil\ on Oracle.
-        If modCommon.g_DbType = CStr(DBTYPE.MYSQL) Then
+        If modCommon.g_DbType = CStr(DBTypeEnum.MySQL) Then
             strValue = Replace(strValue, "\", "\\")
         End If
         Return Replace(strValue, "'", "''")
