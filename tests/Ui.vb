@@ -5,16 +5,14 @@ Imports System.Reflection
 ''' <summary>Drives the programs' forms the way a user does, on this test's thread or as a process.</summary>
 Public Module Ui
 
-    ''' <summary>Runs action; each message box it shows is answered with reply. Returns the boxes' texts.</summary>
-    Public Function Answer(ByVal action As Action, Optional ByVal reply As DialogResult = DialogResult.OK) As List(Of String)
-        Dim texts As New List(Of String)
+    ''' <summary>Runs action; each form that shows meanwhile, message boxes included, is handed once to onForm.</summary>
+    Public Sub Drive(ByVal action As Action, ByVal onForm As Action(Of Form))
+        Dim seen As New HashSet(Of Form)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If f.GetType().Name = "MessageBoxForm" AndAlso f.Visible Then
-                                           texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                                           f.DialogResult = reply
-                                       End If
+                                       ' Handed on outside the tick, as Mono holds the timer while its tick runs.
+                                       If f.Visible AndAlso seen.Add(f) Then f.BeginInvoke(Sub() onForm(f))
                                    Next
                                End Sub
         timer.Start()
@@ -24,11 +22,51 @@ Public Module Ui
             timer.Stop()
             timer.Dispose()
         End Try
+    End Sub
+
+    ''' <summary>Closes the forms a test left open.</summary>
+    Public Sub CloseAll()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            f.Close()
+        Next
+    End Sub
+
+    Public Function IsMessageBox(ByVal f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
+    Public Function BoxText(ByVal f As Form) As String
+        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    ''' <summary>Runs action; each message box it shows is answered with reply. Returns the boxes' texts.</summary>
+    Public Function Answer(ByVal action As Action, Optional ByVal reply As DialogResult = DialogResult.OK) As List(Of String)
+        Dim texts As New List(Of String)
+        Drive(action, Sub(f)
+                          If IsMessageBox(f) Then
+                              texts.Add(BoxText(f))
+                              f.DialogResult = reply
+                          End If
+                      End Sub)
         Return texts
     End Function
 
     Public Function Find(Of T As Control)(ByVal parent As Control, ByVal name As String) As T
         Return CType(parent.Controls.Find(name, True)(0), T)
+    End Function
+
+    Public Function MenuItem(ByVal f As Form, ByVal name As String) As ToolStripItem
+        Dim items As New Stack(Of ToolStripItem)(Find(Of ToolStrip)(f, "mnuMain").Items.Cast(Of ToolStripItem))
+        While items.Count > 0
+            Dim item As ToolStripItem = items.Pop()
+            If item.Name = name Then Return item
+            If TypeOf item Is ToolStripMenuItem Then
+                For Each child As ToolStripItem In CType(item, ToolStripMenuItem).DropDownItems
+                    items.Push(child)
+                Next
+            End If
+        End While
+        Return Nothing
     End Function
 
     ''' <summary>Raises a control's Click the way a mouse click does, through its handlers.</summary>
@@ -41,9 +79,10 @@ Public Module Ui
         Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", Path.Combine(parts)))
     End Function
 
-    ''' <summary>Starts a program of the suite under Mono, in folder, with the given environment.</summary>
+    ''' <summary>Starts a program of the suite under Mono, in folder, with the given environment (no MONO_IOMAP unless given).</summary>
     Public Function Start(ByVal exe As String, ByVal args As String, ByVal folder As String, ByVal ParamArray env() As String) As Process
         Dim psi As New ProcessStartInfo("mono", """" & exe & """ " & args) With {.UseShellExecute = False, .WorkingDirectory = folder}
+        psi.EnvironmentVariables.Remove("MONO_IOMAP")
         For i As Integer = 0 To env.Length - 1 Step 2
             psi.EnvironmentVariables(env(i)) = env(i + 1)
         Next
@@ -61,17 +100,42 @@ Public Module Ui
         Return cond()
     End Function
 
-    ''' <summary>Clicks the window named title at x,y (client coordinates) with xdotool.</summary>
-    Public Sub ClickWindow(ByVal title As String, ByVal x As Integer, ByVal y As Integer)
-        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", "search --name """ & title & """ mousemove --window %1 " & x & " " & y & " click 1") With {.UseShellExecute = False})
-        p.WaitForExit()
-    End Sub
-
-    Public Function WindowExists(ByVal title As String) As Boolean
-        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name """ & title & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Private Function Xdotool(ByVal args As String) As String
+        Dim p As Process = Process.Start(New ProcessStartInfo("xdotool", args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim strOut As String = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
-        Return strOut.Trim() <> ""
+        Return strOut.Trim()
+    End Function
+
+    ''' <summary>Clicks the visible window named title at x,y (its own coordinates).</summary>
+    Public Sub ClickWindow(ByVal title As String, ByVal x As Integer, ByVal y As Integer)
+        Xdotool("mousemove --window " & Newest(title) & " " & x & " " & y & " click 1")
+    End Sub
+
+    ''' <summary>Types text (xdotool key names between braces, e.g. {Tab}) into the visible window named title.</summary>
+    Public Sub TypeWindow(ByVal title As String, ByVal text As String)
+        Xdotool("windowfocus --sync " & Newest(title))
+        For Each part As String In System.Text.RegularExpressions.Regex.Split(text, "(\{\w+\})")
+            If part.StartsWith("{") Then
+                Xdotool("key " & part.Trim("{"c, "}"c))
+            ElseIf part <> "" Then
+                Xdotool("type --delay 50 """ & part & """")
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The visible window named title of the program that connected last.</summary>
+    Public Function Newest(ByVal title As String) As Long
+        Return Xdotool("search --onlyvisible --name """ & title & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) Long.Parse(id)).DefaultIfEmpty(0).Max()
+    End Function
+
+    Public Function WindowExists(ByVal title As String) As Boolean
+        Return Xdotool("search --onlyvisible --name """ & title & """") <> ""
+    End Function
+
+    ''' <summary>The running programs started from name.exe (Mono names them all mono-sgen).</summary>
+    Public Function Running(ByVal name As String) As Process()
+        Return Process.GetProcesses().Where(Function(p) ReadAll("/proc/" & p.Id & "/cmdline").Contains(name & ".exe")).ToArray()
     End Function
 
     Public Function ReadAll(ByVal file As String) As String

@@ -1,0 +1,92 @@
+Imports VisitorManagementSystem
+
+''' <summary>Start, login and the menu (V1-V3).</summary>
+Public Class VmsStartTests
+    Implements IDisposable
+
+    Public Sub New()
+        FreshDatabase()
+        p_DisplayNotification = "N"
+        p_blnPrintPass = False
+    End Sub
+
+    Private Function TryLogin(ByVal f As LoginForm, ByVal user As String, ByVal password As String) As List(Of String)
+        Find(Of TextBox)(f, "txtUsername").Text = user
+        Find(Of TextBox)(f, "txtPassword").Text = password
+        Return Answer(Sub() Click(f, "btnLogin"))
+    End Function
+
+    <Fact>
+    Public Sub StartShowsLoginAndCancelEnds()
+        Dim before As Long = Newest("Visitor Management System")
+        Using p As Process = Start(Path.Combine(Folder, "VisitorManagementSystem.exe"), "", Folder, "MONO_IOMAP", "all")
+            Assert.True(WaitFor(Function() Newest("Visitor Management System") > before))
+            Threading.Thread.Sleep(1000)
+            TypeWindow("Visitor Management System", "{Escape}")
+            Assert.True(p.WaitForExit(15000))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LoginChecksTrialThenPairThenStartsNotification()
+        Dim f As New LoginForm
+        f.Show()
+        Assert.Equal({"VMS Demo Version Trial Period Expired"}, TryLogin(f, "admin", "admin"))
+        Assert.Empty(Register("ANN LEE", "ACME", "555"))
+        Assert.Empty(Register("CY DEE", "GLOBEX", "556"))
+        Assert.Equal({"The username and password pair is incorrect"}, TryLogin(f, "admin", "secret"))
+        Assert.False(Login)
+        p_strFormName = ""
+        Assert.Empty(TryLogin(f, "Admin", "ADMIN"))
+        Assert.True(Login)
+        Assert.Equal("Visitor Management System", p_strFormName)
+        Assert.True(p_blnPhotoIDRequired)
+        Assert.True(WaitFor(Function() Running("PopupRecept").Length = 1 AndAlso Running("PopupNotifyServer").Length = 1))
+        Assert.False(f.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub TrialEndsPastFiftyVisitorsAndForLoneVisitor()
+        Dim f As New LoginForm
+        f.Show()
+        Sql("INSERT INTO VISITOR (NAME, EMAIL) VALUES (:p0, :p1)", "ANN", "ann@example.com")
+        Assert.Equal({"VMS Demo Version Trial Period Expired"}, TryLogin(f, "admin", "admin"))
+        For i As Integer = 1 To 50
+            Sql("INSERT INTO VISITOR (NAME) VALUES (:p0)", "V" & i)
+        Next
+        Assert.Equal({"VMS Demo Version Trial Period Expired"}, TryLogin(f, "admin", "admin"))
+    End Sub
+
+    <Fact>
+    Public Sub MenuDemoItemsShowTheirPictureAndLogOutCloses()
+        Dim menu As New MenuForm
+        Dim shown As New List(Of String)
+        Dim texts As New List(Of String)
+        Drive(Sub() MenuItem(menu, "VisitCloseToolStripMenuItem").PerformClick(),
+              Sub(g)
+                  If TypeOf g Is LoginForm Then
+                      g.Close()
+                  ElseIf TypeOf g Is frmImage Then
+                      Dim pic As PictureBox = Find(Of PictureBox)(g, "PictureBox1")
+                      shown.Add(pic.ImageLocation)
+                      Click(g, "PictureBox1")
+                      g.Close()
+                  ElseIf IsMessageBox(g) Then
+                      texts.Add(BoxText(g))
+                      g.DialogResult = DialogResult.OK
+                  End If
+              End Sub)
+        Assert.Equal({Folder & "\images\visitclose.jpg"}, shown)
+        Assert.Equal({"This is Demo version."}, texts)
+        Assert.True(menu.Visible)
+        MenuItem(menu, "LogOutToolStripMenuItem").PerformClick()
+        Assert.True(menu.IsDisposed)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+        For Each p As Process In Running("PopupRecept").Concat(Running("PopupNotifyServer"))
+            p.Kill()
+        Next
+    End Sub
+End Class
