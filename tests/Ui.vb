@@ -69,10 +69,13 @@ Public Module Ui
         Return Nothing
     End Function
 
-    ''' <summary>Raises a control's Click the way a mouse click does, through its handlers.</summary>
+    ''' <summary>Raises a control's event the way the user's action does, through its handlers: Raise(ctl, "OnClick", EventArgs.Empty).</summary>
+    Public Sub Raise(ByVal ctl As Control, ByVal method As String, ByVal e As EventArgs)
+        ctl.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(ctl, New Object() {e})
+    End Sub
+
     Public Sub Click(ByVal parent As Control, ByVal name As String)
-        Dim ctl As Control = Find(Of Control)(parent, name)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl, New Object() {EventArgs.Empty})
+        Raise(Find(Of Control)(parent, name), "OnClick", EventArgs.Empty)
     End Sub
 
     Public Function Dir(ByVal ParamArray parts() As String) As String

@@ -151,6 +151,7 @@ Public Class clsCommonLib
                 strSQL = "Update sequenceidmastersim SET SIMCurrentVal = '" & sCurVal & "' WHERE OrgCode = '0001' AND SIMCode_PK = '" & Replace(sPKCode, "'", "''") & "'"
             Else
                 sCurVal = "1"
+                sRef = sCurVal
                 strSQL = "Insert Into sequenceidmastersim " & _
                         "(OrgCode,SIMCode_PK,SIMLongDesc,SIMCurrentVal) Values ('0001','" & _
                         Replace(sPKCode, "'", "''") & "','" & Replace(sPKCode, "'", "''") & "','" & sCurVal & "')"
@@ -370,7 +371,7 @@ Public Class clsCommonLib
         dsFontPara = Nothing
 
         Try
-            strSQL = "Select * FROM parametermasterPAM WHERE ParaDescription_PK = '" & Replace(strfont, "'", "''") & " '"
+            strSQL = "Select * FROM parametermasterPAM WHERE ParaDescription_PK = '" & Replace(strfont, "'", "''") & "'"
             dsFontPara = objCon.DataAdapter(CommandType.Text, strSQL, "RegFont")
             strFontName = dsFontPara.Tables("RegFont").Rows(0)("ParaValue")
             strFontSize = dsFontPara.Tables("RegFont").Rows(0)("FontSize")

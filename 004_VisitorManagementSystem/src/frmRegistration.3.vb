@@ -419,14 +419,14 @@ Partial Public Class frmRegistration
 
                     ' The arguments are the mobile number and the modem, separated by a space. A
                     ' space inside either one splits it into extra arguments.
-                    Process.Start(Application.StartupPath & "\Tapi\Dialer.NET.exe", strCellNo & " " & strModem)
+                    Process.Start(IO.Path.Combine(Application.StartupPath, "Tapi", "Dialer.NET.exe"), strCellNo & " " & strModem)
 
                 Else
                     Exit Sub
 
                 End If
             Else
-                Process.Start(Application.StartupPath & "\Tapi\Dialer.NET.exe", strCellNo & " " & strModem)
+                Process.Start(IO.Path.Combine(Application.StartupPath, "Tapi", "Dialer.NET.exe"), strCellNo & " " & strModem)
 
             End If
         Catch ex As Exception

@@ -10,7 +10,8 @@ Imports System.Net.Sockets
 Public Class PopupNotifyServer
 
     Public Shared Sub Main()
-        Dim strFolder As String = AppDomain.CurrentDomain.BaseDirectory
+        ' Started by a path with backslashes, Mono takes the folder above as the base directory.
+        Dim strFolder As String = Path.GetDirectoryName(GetType(PopupNotifyServer).Assembly.Location.Replace("\"c, Path.DirectorySeparatorChar))
         Dim strMessage As String = Nothing
         Dim objListener As New TcpListener(IPAddress.Any, 6666)
         objListener.Start()
