@@ -200,6 +200,12 @@ Public Class RegistrationTests
                                             ElseIf TypeOf g Is frmMaterialDetails AndAlso reloaded = -1 Then
                                                 Dim dgv As DataGridView = Find(Of DataGridView)(g, "dgv")
                                                 dgv.Rows.Add("PO1", "DC1", "", 1, "2")
+                                                dgv.CurrentCell = dgv.Rows(0).Cells("Quantity")
+                                                dgv.BeginEdit(True)
+                                                dgv.EditingControl.Text = "two"
+                                                dgv.CurrentCell = dgv.Rows(0).Cells("PurchaseOrder")
+                                                dgv.EditingControl.Text = "2"
+                                                dgv.EndEdit()
                                                 Click(g, "btnSave")
                                                 dgv.Rows(0).Cells("Material").Value = "Laptop"
                                                 Click(g, "btnSave")
@@ -209,7 +215,7 @@ Public Class RegistrationTests
                                             End If
                                         End Sub
         Drive(Sub() Click(f, "btnMaterialdet"), onForm)
-        Assert.Equal({"Material Can not be blank"}, texts)
+        Assert.Equal({"Quantity must be Decimal", "Material Can not be blank"}, texts)
         Assert.True(f.IsMaterialExist)
         Assert.Equal({"1", "PO1", "DC1", "Laptop", "1", "2"}, f.MaterialDetails.Rows(0).ItemArray.Select(Function(v) v.ToString()))
         reloaded = 0

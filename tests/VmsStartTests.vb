@@ -60,24 +60,30 @@ Public Class VmsStartTests
     <Fact>
     Public Sub MenuDemoItemsShowTheirPictureAndLogOutCloses()
         Dim menu As New MenuForm
+        Dim items() As String = ("Master User Location Department Purpose Category Card LocationCompany DepartmentAllocation Services ServiceProvider LocationService " &
+            "TypeOfService Group GroupUser UserFunction GroupFunction UserAccess GroupAccess Employe Secretory EmployeeUpload VisitorMaster VisitClose " &
+            "VisitIntermediateCLose PeriodBasedVisitor ChangePassword Outward").Split(" "c)
         Dim shown As New List(Of String)
         Dim texts As New List(Of String)
-        Drive(Sub() MenuItem(menu, "VisitCloseToolStripMenuItem").PerformClick(),
-              Sub(g)
-                  If TypeOf g Is LoginForm Then
-                      g.Close()
-                  ElseIf TypeOf g Is frmImage Then
-                      Dim pic As PictureBox = Find(Of PictureBox)(g, "PictureBox1")
-                      shown.Add(pic.ImageLocation)
-                      Click(g, "PictureBox1")
-                      g.Close()
-                  ElseIf IsMessageBox(g) Then
-                      texts.Add(BoxText(g))
-                      g.DialogResult = DialogResult.OK
-                  End If
-              End Sub)
-        Assert.Equal({Folder & "\images\visitclose.jpg"}, shown)
-        Assert.Equal({"This is Demo version."}, texts)
+        Dim onForm As Action(Of Form) = Sub(g)
+                                            If TypeOf g Is LoginForm Then
+                                                g.Close()
+                                            ElseIf TypeOf g Is frmImage Then
+                                                Dim pic As PictureBox = Find(Of PictureBox)(g, "PictureBox1")
+                                                If File.Exists(pic.ImageLocation) Then shown.Add(pic.ImageLocation)
+                                                Click(g, "PictureBox1")
+                                                g.Close()
+                                            ElseIf IsMessageBox(g) Then
+                                                texts.Add(BoxText(g))
+                                                g.DialogResult = DialogResult.OK
+                                            End If
+                                        End Sub
+        For Each strItem As String In items
+            Drive(Sub() MenuItem(menu, strItem & "ToolStripMenuItem").PerformClick(), onForm)
+        Next
+        Assert.Equal(items.Length, shown.Distinct().Count())
+        Assert.Contains(Folder & "\images\visitclose.jpg", shown)
+        Assert.Equal(Enumerable.Repeat("This is Demo version.", items.Length), texts)
         Assert.True(menu.Visible)
         MenuItem(menu, "LogOutToolStripMenuItem").PerformClick()
         Assert.True(menu.IsDisposed)
