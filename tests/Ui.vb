@@ -133,7 +133,7 @@ Public Module Ui
     End Function
 
     Public Function WindowExists(ByVal title As String) As Boolean
-        Return Xdotool("search --onlyvisible --name """ & title & """") <> ""
+        Return Newest(title) <> 0
     End Function
 
     ''' <summary>The running programs started from name.exe (Mono names them all mono-sgen).</summary>
