@@ -9,7 +9,8 @@ Public Class NotifyArgsTests
 
     Public Sub New()
         Directory.CreateDirectory(strFolder)
-        Using bmp As New Bitmap(40, 60)
+        Using bmp As New Bitmap(40, 60), g As Graphics = Graphics.FromImage(bmp)
+            g.Clear(Color.Red)
             bmp.Save(Path.Combine(strFolder, "c:\\1.jpg"), Imaging.ImageFormat.Jpeg)
         End Using
     End Sub
@@ -40,7 +41,7 @@ Public Class NotifyArgsTests
     End Sub
 
     <Fact>
-    Public Sub SendLaterStaysOpenOnceThenDontSendEnds()
+    Public Sub SendLaterStaysOpenOnce()
         StartRecept()
         StartNotify()
         ClickWindow("TaskBarNotifier", 170, 170)
@@ -50,10 +51,16 @@ Public Class NotifyArgsTests
         Threading.Thread.Sleep(1500)
         Assert.False(objNotify.HasExited)
         Assert.Single(Answers())
-        ClickWindow("TaskBarNotifier", 300, 170)
+    End Sub
+
+    <Fact>
+    Public Sub DontSendAtItsFirstLettersEnds()
+        StartRecept()
+        StartNotify()
+        ClickWindow("TaskBarNotifier", 232, 170)
         Assert.True(objNotify.WaitForExit(10000))
-        Assert.True(WaitFor(Function() Answers().Length = 2))
-        Assert.EndsWith("Dont Send" & vbCrLf, Answers()(1))
+        Assert.True(WaitFor(Function() Answers().Length = 1))
+        Assert.EndsWith("Dont Send" & vbCrLf, Answers()(0))
     End Sub
 
     <Fact>
@@ -65,8 +72,18 @@ Public Class NotifyArgsTests
     End Sub
 
     <Fact>
-    Public Sub CloseButtonEnds()
+    Public Sub ShowsVisitorOnScreenAndCloseButtonEnds()
         StartNotify()
+        Dim rect As Rectangle = WindowBounds("TaskBarNotifier")
+        Using bmp As New Bitmap(rect.Width, rect.Height), g As Graphics = Graphics.FromImage(bmp)
+            g.CopyFromScreen(rect.Location, Point.Empty, rect.Size)
+            Dim pixels As List(Of Color) = (From x In Enumerable.Range(0, rect.Width) From y In Enumerable.Range(0, rect.Height) Select bmp.GetPixel(x, y)).ToList()
+            ' The photo, the content text, the titles and the close button.
+            Assert.Contains(pixels, Function(c) c.R > 200 AndAlso c.G < 50 AndAlso c.B < 50)
+            For Each clr As Color In {Color.Yellow, Color.LightYellow, Color.FromArgb(192, 192, 192)}
+                Assert.Contains(pixels, Function(c) c.ToArgb() = clr.ToArgb())
+            Next
+        End Using
         ClickWindow("TaskBarNotifier", 285, 45)
         Assert.True(objNotify.WaitForExit(10000))
     End Sub

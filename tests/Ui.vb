@@ -132,6 +132,12 @@ Public Module Ui
         Return Xdotool("search --onlyvisible --name """ & title & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) Long.Parse(id)).DefaultIfEmpty(0).Max()
     End Function
 
+    ''' <summary>Where the visible window named title stands on the screen.</summary>
+    Public Function WindowBounds(ByVal title As String) As Rectangle
+        Dim geometry As Dictionary(Of String, Integer) = Xdotool("getwindowgeometry --shell " & Newest(title)).Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(l) l.Split("="c)).ToDictionary(Function(kv) kv(0), Function(kv) Integer.Parse(kv(1)))
+        Return New Rectangle(geometry("X"), geometry("Y"), geometry("WIDTH"), geometry("HEIGHT"))
+    End Function
+
     Public Function WindowExists(ByVal title As String) As Boolean
         Return Newest(title) <> 0
     End Function

@@ -56,7 +56,7 @@ Namespace RENRITRO.Notification
             ShowInTaskbar = False
             TopMost = True
             Text = "TaskBarNotifier"
-            DoubleBuffered = True
+            ResizeRedraw = True
         End Sub
 
         Public ReadOnly Property ContentText As String
@@ -177,12 +177,13 @@ Namespace RENRITRO.Notification
             Dim pt As New Point(e.X, e.Y - (Height - If(bmpBackground Is Nothing, Height, bmpBackground.Height)))
             If CloseButtonClickEnabled AndAlso CloseRectangle.Contains(pt) Then
                 RaiseEvent CloseButtonClick(Me, EventArgs.Empty)
-            ElseIf TitleClickEnabled AndAlso TitleRectangle.Contains(pt) Then
-                RaiseEvent TitleClick(Me, EventArgs.Empty)
+            ElseIf TitleClickEnabled2 AndAlso TitleRectangle2.Contains(pt) Then
+                ' Where title areas overlap, the click belongs to the title drawn there last.
+                RaiseEvent TitleClick2(Me, EventArgs.Empty)
             ElseIf TitleClickEnabled1 AndAlso TitleRectangle1.Contains(pt) Then
                 RaiseEvent TitleClick1(Me, EventArgs.Empty)
-            ElseIf TitleClickEnabled2 AndAlso TitleRectangle2.Contains(pt) Then
-                RaiseEvent TitleClick2(Me, EventArgs.Empty)
+            ElseIf TitleClickEnabled AndAlso TitleRectangle.Contains(pt) Then
+                RaiseEvent TitleClick(Me, EventArgs.Empty)
             End If
             Invalidate()
         End Sub
