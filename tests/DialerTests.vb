@@ -50,17 +50,20 @@ Public Class DialerTests
     End Sub
 
     <Fact>
-    Public Sub AreaCodeDialogSavesAndReloadsCodes()
-        Dim f As New frmAreaCode
-        f.Show()
-        Find(Of TextBox)(f, "txtCountryCode").Text = "91"
-        Find(Of TextBox)(f, "txtAreaCode").Text = "22"
-        Click(f, "cmdOK")
-        Assert.False(f.Visible)
-        Dim g As New frmAreaCode
-        g.Show()
-        Assert.Equal("91", Find(Of TextBox)(g, "txtCountryCode").Text)
-        Assert.Equal("22", Find(Of TextBox)(g, "txtAreaCode").Text)
-        g.Close()
+    Public Sub AreaCodeDialogSavesCodesAndHandsBackTheMainForm()
+        Dim strCodes() As String = {CStr(New Random().Next(10, 99)), CStr(New Random().Next(100, 999))}
+        Using p As Process = Start(strExe, "3456 0", Path.GetTempPath(), "TAPI3LIB_LOG", strLog)
+            Assert.True(WaitFor(Function() ReadAll(strLog).Contains("connect")))
+            Threading.Thread.Sleep(1000)
+            ' The Area Code button lies below the form's visible part: the user reaches it with Tab.
+            TypeWindow("Dialer.NET", "{Tab}{space}")
+            Assert.True(WaitFor(Function() WindowExists("^Area Code Setting$")))
+            TypeWindow("^Area Code Setting$", strCodes(0) & "{Tab}" & strCodes(1) & "{Tab}{space}")
+            Assert.True(WaitFor(Function() Not WindowExists("^Area Code Setting$")))
+            Assert.Equal(strCodes(0), GetSetting("Dialer.NET", "AreaCodeSetting", "CountryAreaCode"))
+            Assert.Equal(strCodes(1), GetSetting("Dialer.NET", "AreaCodeSetting", "AreaCode"))
+            ClickWindow("Dialer.NET", 110, 38)
+            Assert.True(p.WaitForExit(20000))
+        End Using
     End Sub
 End Class

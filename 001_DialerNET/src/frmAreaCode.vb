@@ -24,8 +24,9 @@ Public Class frmAreaCode
         ' Save the Setting in Windows Register
         SaveSetting("Dialer.NET", "AreaCodeSetting", "CountryAreaCode", strCountryCode)
         SaveSetting("Dialer.NET", "AreaCodeSetting", "AreaCode", strAreaCode)
-        ' Hides rather than closes, so the instance can be shown again without Load rerunning.
-        Me.Hide()
+        ' Ends the dialog by hiding rather than closing it, so the instance can be shown again
+        ' without Load rerunning; a plain Hide would leave the owner disabled.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub frmAreaCode_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
