@@ -35,6 +35,16 @@ Public Class RegistrationTests
         Raise(dgv, "OnClick", EventArgs.Empty)
     End Sub
 
+    ''' <summary>Paints the grid as the screen does; tells whether the cell shows dark text.</summary>
+    Private Function TextShown(ByVal dgv As DataGridView, ByVal row As Integer, ByVal column As String) As Boolean
+        Using bmp As New Bitmap(dgv.Width, dgv.Height)
+            dgv.DrawToBitmap(bmp, New Rectangle(Point.Empty, dgv.Size))
+            Dim rect As Rectangle = dgv.GetCellDisplayRectangle(dgv.Columns(column).Index, row, True)
+            rect.Inflate(-3, -3)
+            Return (From x In Enumerable.Range(rect.Left, rect.Width) From y In Enumerable.Range(rect.Top, rect.Height) Where bmp.GetPixel(x, y).GetBrightness() < 0.3).Any()
+        End Using
+    End Function
+
     <Fact>
     Public Sub VisitDetailsAndPeriodBaseOpenRegistration()
         Dim menu As New MenuForm
@@ -68,8 +78,12 @@ Public Class RegistrationTests
         Assert.Empty(Save(f))
         Assert.Equal("", Find(Of TextBox)(f, "txtFirstName").Text)
         Assert.Null(Find(Of PictureBox)(f, "picCapture").Image)
+        Sql("INSERT INTO VISITOR (NAME, COMPANYNAME, DAILY_PERIODBASED) VALUES (:p0, :p1, :p2)", "ANNA ROSS", "GLOBEX", "D")
         Search(Find(Of TextBox)(f, "txtFirstName"), "ann")
-        Assert.Equal(1, Find(Of DataGridView)(f, "DGVisitor").RowCount)
+        Dim dgv As DataGridView = Find(Of DataGridView)(f, "DGVisitor")
+        Assert.Equal(2, dgv.RowCount)
+        ' The visitor without a photo is listed, readable, beside the one with a photo.
+        Assert.True(TextShown(dgv, 1, "Name"))
         Pick(f, "DGVisitor")
         Assert.Equal("ANN LEE", Find(Of TextBox)(f, "txtFirstName").Text)
         Assert.Equal("ACME", Find(Of TextBox)(f, "txtVisitorCompany").Text)
@@ -103,6 +117,7 @@ Public Class RegistrationTests
         Dim f As frmRegistration = Opened()
         Search(Find(Of TextBox)(f, "txtEmpName"), "smi")
         Assert.True(Find(Of DataGridView)(f, "DGEmp").Visible)
+        Assert.True(TextShown(Find(Of DataGridView)(f, "DGEmp"), 0, "Name"))
         Pick(f, "DGEmp")
         Assert.Equal("BOB SMITH", Find(Of TextBox)(f, "txtEmpName").Text)
         Assert.Equal("E1", Find(Of TextBox)(f, "txtEmpCode").Text)
@@ -192,14 +207,22 @@ Public Class RegistrationTests
     Public Sub MaterialRowsAreCheckedHandedBackAndReloaded()
         Dim f As frmRegistration = Opened()
         Dim texts As New List(Of String)
-        Dim reloaded As Integer = -1
+        Dim reloaded As New List(Of String)
         Dim onForm As Action(Of Form) = Sub(g)
+                                            Dim dgv As DataGridView = g.Controls.Find("dgv", True).Cast(Of DataGridView).FirstOrDefault()
                                             If IsMessageBox(g) Then
                                                 texts.Add(BoxText(g))
                                                 g.DialogResult = DialogResult.OK
-                                            ElseIf TypeOf g Is frmMaterialDetails AndAlso reloaded = -1 Then
-                                                Dim dgv As DataGridView = Find(Of DataGridView)(g, "dgv")
-                                                dgv.Rows.Add("PO1", "DC1", "", 1, "2")
+                                            ElseIf TypeOf g Is frmMaterialDetails AndAlso f.MaterialDetails Is Nothing Then
+                                                dgv.Rows.Add("PO1", "DC1", "", Nothing, "2")
+                                                dgv.Rows.Add("PO2", "DC2", "Bag", Nothing, "3")
+                                                For Each pair In {"Kg", "Box"}.Select(Function(unit, i) Tuple.Create(unit, i))
+                                                    ' The unit is picked from the UOM cell's own list, as the user does.
+                                                    dgv.CurrentCell = dgv.Rows(pair.Item2).Cells("UOM")
+                                                    dgv.BeginEdit(True)
+                                                    Dim cbo As ComboBox = CType(dgv.EditingControl, ComboBox)
+                                                    cbo.SelectedIndex = cbo.FindStringExact(pair.Item1)
+                                                Next
                                                 dgv.CurrentCell = dgv.Rows(0).Cells("Quantity")
                                                 dgv.BeginEdit(True)
                                                 dgv.EditingControl.Text = "two"
@@ -210,17 +233,17 @@ Public Class RegistrationTests
                                                 dgv.Rows(0).Cells("Material").Value = "Laptop"
                                                 Click(g, "btnSave")
                                             ElseIf TypeOf g Is frmMaterialDetails Then
-                                                reloaded = Find(Of DataGridView)(g, "dgv").Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                                reloaded.AddRange(From r As DataGridViewRow In dgv.Rows Where Not r.IsNewRow Select CStr(r.Cells("Material").FormattedValue & "/" & r.Cells("UOM").FormattedValue))
                                                 g.Close()
                                             End If
                                         End Sub
         Drive(Sub() Click(f, "btnMaterialdet"), onForm)
         Assert.Equal({"Quantity must be Decimal", "Material Can not be blank"}, texts)
         Assert.True(f.IsMaterialExist)
-        Assert.Equal({"1", "PO1", "DC1", "Laptop", "1", "2"}, f.MaterialDetails.Rows(0).ItemArray.Select(Function(v) v.ToString()))
-        reloaded = 0
+        Assert.Equal({"1", "PO1", "DC1", "Laptop", "2", "2"}, f.MaterialDetails.Rows(0).ItemArray.Select(Function(v) v.ToString()))
+        Assert.Equal({"2", "PO2", "DC2", "Bag", "3", "3"}, f.MaterialDetails.Rows(1).ItemArray.Select(Function(v) v.ToString()))
         Drive(Sub() Click(f, "btnMaterialdet"), onForm)
-        Assert.Equal(1, reloaded)
+        Assert.Equal({"Laptop/Kg", "Bag/Box"}, reloaded)
     End Sub
 
     <Fact>

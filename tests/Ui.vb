@@ -8,11 +8,20 @@ Public Module Ui
     ''' <summary>Runs action; each form that shows meanwhile, message boxes included, is handed once to onForm.</summary>
     Public Sub Drive(ByVal action As Action, ByVal onForm As Action(Of Form))
         Dim seen As New HashSet(Of Form)
+        Dim failure As Exception = Nothing
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
                                        ' Handed on outside the tick, as Mono holds the timer while its tick runs.
-                                       If f.Visible AndAlso seen.Add(f) Then f.BeginInvoke(Sub() onForm(f))
+                                       If f.Visible AndAlso seen.Add(f) Then f.BeginInvoke(Sub()
+                                                                                                Try
+                                                                                                    onForm(f)
+                                                                                                Catch ex As Exception
+                                                                                                    ' A failed check closes its form, so that the action returns and the test fails.
+                                                                                                    failure = If(failure, ex)
+                                                                                                    f.Close()
+                                                                                                End Try
+                                                                                            End Sub)
                                    Next
                                End Sub
         timer.Start()
@@ -22,6 +31,7 @@ Public Module Ui
             timer.Stop()
             timer.Dispose()
         End Try
+        If failure IsNot Nothing Then Throw failure
     End Sub
 
     ''' <summary>Closes the forms a test left open.</summary>

@@ -56,6 +56,10 @@ Public Class frmMaterialDetails
             .DataSource = objDS.Tables(0).DefaultView
             .HeaderText = "UOM"
         End With
+        ' The form's BindingContext is made before any edit: the UOM editor asks for it, and under
+        ' Mono the grid rebinds when it first appears, which ends that edit. The rebind also makes
+        ' the new-row placeholder anew with the bound unit list.
+        Me.BindingContext = New BindingContext
         ' Called after the UOM combo is bound, because reloaded rows pick their unit through the
         ' combo.
         If _blnIsMaterialExist = True Then
@@ -329,9 +333,12 @@ Public Class frmMaterialDetails
 
                         objdr.Item("Material") = CStr(objdgvr.Cells("Material").Value.ToString())
 
-                        ' This is the combo's ValueMember (UOMID), not the description. It is
+                        ' This is the UOMID (the combo's ValueMember) of the unit the cell shows,
+                        ' not the description, which is all that the cell holds under Mono. It is
                         ' stored as text because CreateDataTable makes every column a String.
-                        objdr.Item("UOM") = objdgvr.Cells("UOM").Value
+                        For Each objUOM As DataRow In objDS.Tables(0).Rows
+                            If objUOM("DESCRIPTION").Equals(objdgvr.Cells("UOM").FormattedValue) Then objdr.Item("UOM") = objUOM("UOMID")
+                        Next
 
                         objdr.Item("Quantity") = CStr(objdgvr.Cells("Quantity").Value.ToString())
 

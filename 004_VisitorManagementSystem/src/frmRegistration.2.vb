@@ -219,6 +219,14 @@ Partial Public Class frmRegistration
         DGVisitor.Visible = False
     End Sub
 
+    Private Sub DGVisitor_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGVisitor.CellFormatting
+        ' A visitor without a photo keeps a null Photo cell, which is shown empty.
+        If e.Value Is DBNull.Value Then
+            e.Value = Nothing
+            e.FormattingApplied = True
+        End If
+    End Sub
+
     Private Sub DGEmp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGEmp.Click
         setEmployeeDetails(DGEmp.CurrentRow.Cells("Emp Code").Value.ToString)
 

@@ -361,6 +361,11 @@ Partial Public Class frmRegistration
 
             DGVisitor.RowHeadersWidth = 4
             DGVisitor.AutoResizeRows(DataGridViewAutoSizeRowsMode.AllCellsExceptHeaders)
+            ' Rows stay at least as tall as the template, so a visitor without a photo still shows
+            ' its text.
+            For Each objRow As DataGridViewRow In DGVisitor.Rows
+                objRow.Height = Math.Max(objRow.Height, DGVisitor.RowTemplate.Height)
+            Next
             DGVisitor.Columns(0).Visible = False
 
         Catch ex As Exception
@@ -421,7 +426,6 @@ Partial Public Class frmRegistration
         DGEmp.Columns(2).Width = 125
         DGEmp.Columns(3).Width = 90
 
-        DGEmp.AutoResizeRows(DataGridViewAutoSizeRowsMode.AllCellsExceptHeaders)
 
         ' The grid is moved onto the form itself and placed at a fixed position above the other
         ' controls, so it works as a drop-down list.
