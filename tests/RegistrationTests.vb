@@ -47,6 +47,8 @@ Public Class RegistrationTests
 
     <Fact>
     Public Sub VisitDetailsAndPeriodBaseOpenRegistration()
+        Register("ANN LEE", "ACME", "555")
+        Register("CY DEE", "GLOBEX", "556")
         Dim menu As New MenuForm
         Dim kinds As New List(Of Boolean)
         Drive(Sub() MenuItem(menu, "VisitDetailsToolStripMenuItem").PerformClick(),
@@ -62,7 +64,7 @@ Public Class RegistrationTests
                           Click(r, "btnCancel")
                       End If
                   ElseIf TypeOf g Is LoginForm Then
-                      g.Close()
+                      SignIn(g)
                   End If
               End Sub)
         Assert.Equal({False, True}, kinds)

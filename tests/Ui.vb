@@ -127,7 +127,11 @@ Public Module Ui
 
     ''' <summary>Types text (xdotool key names between braces, e.g. {Tab}) into the visible window named title.</summary>
     Public Sub TypeWindow(ByVal title As String, ByVal text As String)
-        Xdotool("windowfocus --sync " & Newest(title))
+        TypeWindow(Newest(title), text)
+    End Sub
+
+    Public Sub TypeWindow(ByVal window As Long, ByVal text As String)
+        Xdotool("windowfocus --sync " & window)
         For Each part As String In System.Text.RegularExpressions.Regex.Split(text, "(\{\w+\})")
             If part.StartsWith("{") Then
                 Xdotool("key " & part.Trim("{"c, "}"c))
@@ -137,10 +141,34 @@ Public Module Ui
         Next
     End Sub
 
+    ''' <summary>The visible windows named title.</summary>
+    Public Function Windows(ByVal title As String) As Long()
+        Return Xdotool("search --onlyvisible --name """ & title & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) Long.Parse(id)).ToArray()
+    End Function
+
     ''' <summary>The visible window named title of the program that connected last.</summary>
     Public Function Newest(ByVal title As String) As Long
-        Return Xdotool("search --onlyvisible --name """ & title & """").Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Select(Function(id) Long.Parse(id)).DefaultIfEmpty(0).Max()
+        Return Windows(title).DefaultIfEmpty(0).Max()
     End Function
+
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal name As IntPtr) As IntPtr
+    Private Declare Function XInternAtom Lib "libX11.so.6" (ByVal display As IntPtr, ByVal name As String, ByVal onlyIfExists As Boolean) As Long
+    Private Declare Function XSendEvent Lib "libX11.so.6" (ByVal display As IntPtr, ByVal window As Long, ByVal propagate As Boolean, ByVal mask As Long, ByVal ev() As Long) As Integer
+    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal display As IntPtr) As Integer
+
+    ''' <summary>Closes the window as its close box does: sends it the WM_DELETE_WINDOW message that a window manager sends.</summary>
+    Public Sub CloseWindow(ByVal window As Long)
+        Dim display As IntPtr = XOpenDisplay(IntPtr.Zero)
+        ' An XClientMessageEvent: type ClientMessage (33), window, message_type, format 32, data.
+        Dim ev(23) As Long
+        ev(0) = 33
+        ev(4) = window
+        ev(5) = XInternAtom(display, "WM_PROTOCOLS", False)
+        ev(6) = 32
+        ev(7) = XInternAtom(display, "WM_DELETE_WINDOW", False)
+        XSendEvent(display, window, False, 0, ev)
+        XCloseDisplay(display)
+    End Sub
 
     ''' <summary>Where the visible window named title stands on the screen.</summary>
     Public Function WindowBounds(ByVal title As String) As Rectangle

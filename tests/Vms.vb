@@ -32,6 +32,13 @@ Public Module Vms
         Sql("INSERT INTO EMPLOYEEMST (EMPLOYEEID, EMPLOYEENAME, COMPANYID, DEPARTMENTID, FLOOR, EXTENSION, EMPCELLNO, WORKINGSTATUS) VALUES (:p0, :p1, 'TCS', 'HR', 'First', '201', :p2, 'C')", id, name, mobile)
     End Sub
 
+    ''' <summary>Logs in on the login form as its user does.</summary>
+    Public Sub SignIn(ByVal f As Form, Optional ByVal user As String = "admin", Optional ByVal password As String = "admin")
+        Find(Of TextBox)(f, "txtUsername").Text = user
+        Find(Of TextBox)(f, "txtPassword").Text = password
+        Click(f, "btnLogin")
+    End Sub
+
     ''' <summary>Fills the visitor's required fields as a user does.</summary>
     Public Sub FillVisitor(ByVal f As frmRegistration, ByVal name As String, ByVal company As String, ByVal mobile As String, Optional ByVal host As String = "BOB")
         Find(Of TextBox)(f, "txtFirstName").Text = name

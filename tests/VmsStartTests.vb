@@ -11,18 +11,33 @@ Public Class VmsStartTests
     End Sub
 
     Private Function TryLogin(ByVal f As LoginForm, ByVal user As String, ByVal password As String) As List(Of String)
-        Find(Of TextBox)(f, "txtUsername").Text = user
-        Find(Of TextBox)(f, "txtPassword").Text = password
-        Return Answer(Sub() Click(f, "btnLogin"))
+        Return Answer(Sub() SignIn(f, user, password))
+    End Function
+
+    ''' <summary>Starts the program as its user does; hands back its login window once that shows.</summary>
+    Private Function StartToLogin(ByRef login As Long) As Process
+        Dim before() As Long = Windows("^Visitor Management System$")
+        StartToLogin = Start(Path.Combine(Folder, "VisitorManagementSystem.exe"), "", Folder, "MONO_IOMAP", "all")
+        Assert.True(WaitFor(Function() Windows("^Visitor Management System$").Except(before).Any()))
+        login = Windows("^Visitor Management System$").Except(before).First()
+        Threading.Thread.Sleep(1000)
     End Function
 
     <Fact>
     Public Sub StartShowsLoginAndCancelEnds()
-        Dim before As Long = Newest("Visitor Management System")
-        Using p As Process = Start(Path.Combine(Folder, "VisitorManagementSystem.exe"), "", Folder, "MONO_IOMAP", "all")
-            Assert.True(WaitFor(Function() Newest("Visitor Management System") > before))
-            Threading.Thread.Sleep(1000)
-            TypeWindow("Visitor Management System", "{Escape}")
+        Dim login As Long
+        Using p As Process = StartToLogin(login)
+            TypeWindow(login, "{Escape}")
+            Assert.True(p.WaitForExit(15000))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ClosingLoginEndsWithoutMenu()
+        Dim login As Long
+        Using p As Process = StartToLogin(login)
+            CloseWindow(login)
+            ' The menu, had it opened, would keep the program running.
             Assert.True(p.WaitForExit(15000))
         End Using
     End Sub
@@ -59,6 +74,8 @@ Public Class VmsStartTests
 
     <Fact>
     Public Sub MenuDemoItemsShowTheirPictureAndLogOutCloses()
+        Register("ANN LEE", "ACME", "555")
+        Register("CY DEE", "GLOBEX", "556")
         Dim menu As New MenuForm
         Dim items() As String = ("Master User Location Department Purpose Category Card LocationCompany DepartmentAllocation Services ServiceProvider LocationService " &
             "TypeOfService Group GroupUser UserFunction GroupFunction UserAccess GroupAccess Employe Secretory EmployeeUpload VisitorMaster VisitClose " &
@@ -67,7 +84,7 @@ Public Class VmsStartTests
         Dim texts As New List(Of String)
         Dim onForm As Action(Of Form) = Sub(g)
                                             If TypeOf g Is LoginForm Then
-                                                g.Close()
+                                                SignIn(g)
                                             ElseIf TypeOf g Is frmImage Then
                                                 Dim pic As PictureBox = Find(Of PictureBox)(g, "PictureBox1")
                                                 If File.Exists(pic.ImageLocation) Then shown.Add(pic.ImageLocation)
@@ -91,7 +108,7 @@ Public Class VmsStartTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         CloseAll()
-        For Each p As Process In Running("PopupRecept").Concat(Running("PopupNotifyServer"))
+        For Each p As Process In Running("PopupRecept").Concat(Running("PopupNotifyServer")).Concat(Running("VisitorManagementSystem"))
             p.Kill()
         Next
     End Sub

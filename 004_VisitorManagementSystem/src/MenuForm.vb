@@ -30,6 +30,10 @@ Public Class MenuForm
             objCommon.getDatabaseType()
             Me.Text = g_AppName
 
+        Else
+            ' Leaving the login without logging in, by its close box too, ends the program as its
+            ' Cancel does.
+            End
         End If
 
     End Sub
