@@ -426,7 +426,6 @@ Partial Public Class frmRegistration
         DGEmp.Columns(2).Width = 125
         DGEmp.Columns(3).Width = 90
 
-
         ' The grid is moved onto the form itself and placed at a fixed position above the other
         ' controls, so it works as a drop-down list.
         DGEmp.Parent = Me
