@@ -87,6 +87,8 @@ Partial Class MyApplication
     Public Function byteArrayToImage(ByVal byteArrayIn() As Byte) As System.Drawing.Image
         Dim ms As New MemoryStream
         ms.Write(byteArrayIn, 0, byteArrayIn.Length)
+        ' The image is read from the stream's start, not from where the write left it.
+        ms.Position = 0
         Dim returnImage As System.Drawing.Image
         Try
             ' The stream stays open because the returned image keeps reading from it.
@@ -116,6 +118,7 @@ Partial Class MyApplication
         Dim stm As New MemoryStream(bytes, 0, bytes.Length)
 
         stm.Write(bytes, 0, bytes.Length)
+        stm.Position = 0
 
         objImgs = Bitmap.FromStream(stm, True)
 
