@@ -129,6 +129,8 @@ Public Class frmMain
 
             Dim m_objTAPI As New TAPI3Lib.TAPI
             m_objTAPI.Initialize()
+            ' Hang up shuts down the instance that was initialized.
+            objTAPI = m_objTAPI
             objAddrs = m_objTAPI.Addresses
 
             Load_Modems()
@@ -151,6 +153,7 @@ Public Class frmMain
             bInCall = True
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
             MsgBox("Please check modem settings")
         End Try
     End Sub
