@@ -43,6 +43,8 @@ Public Class PublicClassesTests
             Assert.Equal("", objOther.Identity.Name)
             Assert.True(objOther.IsInRole("Guest"))
         Next
+        Sql("DROP TABLE usermasterUSM")
+        Assert.False(New MyIPrincipal("Ann", "s3cret").Identity.IsAuthenticated)
     End Sub
 
     <Fact>
@@ -57,6 +59,7 @@ Public Class PublicClassesTests
         Assert.True(objCommon.ValidateField("", 4, False))
         Assert.True(objCommon.ValidateField("x", True))
         Assert.False(objCommon.ValidateField(" ", True))
+        Assert.True(objCommon.ValidateField(" ", False))
         Assert.Equal({55, 8, 46, 0, 0}, {objCommon.Numeric_Chk(55), objCommon.Numeric_Chk(8), objCommon.Numeric_Chk(46, "12"), objCommon.Numeric_Chk(46, "1.2"), objCommon.Numeric_Chk(65)})
         Assert.Equal("0000042", objCommon.Pad(7, "0", "42"))
         Assert.Equal("O''Neil", objCommon.TrimReplace(" O'Neil "))
@@ -71,7 +74,10 @@ Public Class PublicClassesTests
         Assert.Equal("V0000043/X", objCommon.UpdateID("VIS"))
         objCommon.RollbackID("VIS")
         Assert.Equal("42", Sql("SELECT SIMCurrentVal FROM sequenceidmastersim WHERE SIMCode_PK = 'VIS'"))
-        Assert.Throws(Of IndexOutOfRangeException)(Function() objCommon.UpdateID("NONE"))
+        ' A code with no row this year starts at 1, and has nothing to roll back before that.
+        objCommon.RollbackID("NEW")
+        Assert.Equal("0000001", objCommon.UpdateID("NEW"))
+        Assert.Equal("0000002", objCommon.UpdateID("NEW"))
     End Sub
 
     <Fact>
@@ -89,6 +95,8 @@ Public Class PublicClassesTests
         Dim fnt As Font = objCommon.GetFont("REGFONT")
         Assert.Equal(12.0F, fnt.Size)
         Assert.Null(objCommon.GetFont("NOFONT"))
+        Sql("DROP TABLE PARAMETERMASTERPAM")
+        Assert.Null(objCommon.GetFont("REGFONT"))
     End Sub
 
     <Fact>

@@ -194,14 +194,23 @@ Public Class RegistrationTests
         p_blnPrintPass = True
         Dim pdfs As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim before As Integer = If(Directory.Exists(pdfs), Directory.GetFiles(pdfs).Length, 0)
+        Dim strLogo As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Folder, "CompanyLogo")).FullName, "RENRITRO.jpg")
+        Using bmp As New Bitmap(89, 42)
+            bmp.Save(strLogo, Imaging.ImageFormat.Jpeg)
+        End Using
         Dim f As frmRegistration = Opened()
         FillVisitor(f, "ANN LEE", "ACME", "555")
         Dim shown As String = Nothing
+        Dim logo As Image = Nothing
         Assert.Empty(Save(f, Sub(pass)
                                  shown = Find(Of Label)(pass, "lblVisitorNameV").Text & "/" & Find(Of Label)(pass, "lblCompanyNameV").Text & "/" & Find(Of Label)(pass, "lblSrNO").Text
+                                 logo = Find(Of PictureBox)(pass, "picLogo").Image
                                  Click(pass, "btnPrint")
                              End Sub))
+        File.Delete(strLogo)
         Assert.Equal("ANN LEE/ACME/1", shown)
+        ' The chosen company's logo, from CompanyLogo.
+        Assert.NotNull(logo)
         Assert.True(WaitFor(Function() Directory.Exists(pdfs) AndAlso Directory.GetFiles(pdfs, "*.pdf").Length > before, 30))
     End Sub
 
@@ -225,6 +234,9 @@ Public Class RegistrationTests
                                                     Dim cbo As ComboBox = CType(dgv.EditingControl, ComboBox)
                                                     cbo.SelectedIndex = cbo.FindStringExact(pair.Item1)
                                                 Next
+                                                ' Opening a chosen unit again keeps it.
+                                                dgv.CurrentCell = dgv.Rows(0).Cells("UOM")
+                                                dgv.BeginEdit(True)
                                                 dgv.CurrentCell = dgv.Rows(0).Cells("Quantity")
                                                 dgv.BeginEdit(True)
                                                 dgv.EditingControl.Text = "two"

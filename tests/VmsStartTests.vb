@@ -51,8 +51,9 @@ Public Class VmsStartTests
         Assert.Empty(Register("CY DEE", "GLOBEX", "556"))
         Assert.Equal({"The username and password pair is incorrect"}, TryLogin(f, "admin", "secret"))
         Assert.False(Login)
+        Assert.Equal({"The username and password pair is incorrect"}, TryLogin(f, "admin", "ADMIN"))
         p_strFormName = ""
-        Assert.Empty(TryLogin(f, "Admin", "ADMIN"))
+        Assert.Empty(TryLogin(f, "Admin", "admin"))
         Assert.True(Login)
         Assert.Equal("Visitor Management System", p_strFormName)
         Assert.True(p_blnPhotoIDRequired)

@@ -36,6 +36,7 @@ Public Class BaseMenuForm
         ' Set before ShowDialog so the registration screen already has the value when it loads.
         f.ForContractEmp = False
         f.ShowDialog()
+        f.Dispose()
         f = Nothing
 
         Me.Show()

@@ -7,7 +7,7 @@ Public Class LoginForm
 
     Private Sub OK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogin.Click
         If GetNumberOfRecords() = True Then
-            If txtUsername.Text.ToLower = "admin" And txtPassword.Text.ToLower = "admin" Then
+            If txtUsername.Text.ToLower = "admin" And txtPassword.Text = "admin" Then
                 Login = True
                 GetParameters()
                 Dim p As System.Diagnostics.Process() = System.Diagnostics.Process.GetProcessesByName("PopupRecept")
@@ -85,6 +85,7 @@ Public Class LoginForm
             RetreiveCompanyLogo()
 
         Catch ex As Exception
+            valid = False
         Finally
             If drData IsNot Nothing AndAlso drData.IsClosed = False Then
                 drData.Close()

@@ -136,7 +136,7 @@ Public Class MenuForm
             mnuMain.ShowItemToolTips = False
 
         Catch objX As Exception
-            drFormName.Close()
+            If drFormName IsNot Nothing Then drFormName.Close()
             MsgBox(objX.Message)
 
         End Try
@@ -178,7 +178,7 @@ Public Class MenuForm
 
     Private Sub getUserInfo()
 
-        Dim drFormName As System.Data.Common.DbDataReader
+        Dim drFormName As System.Data.Common.DbDataReader = Nothing
 
         Select Case g_DbType
             Case 1
@@ -204,7 +204,7 @@ Public Class MenuForm
             Throw objX
         Finally
 
-            drFormName.Close()
+            If drFormName IsNot Nothing Then drFormName.Close()
 
         End Try
 

@@ -91,7 +91,7 @@ Public Class MyIIdentity
 
         Catch ex As Exception
         Finally
-            If Not objRdrUser.IsClosed Then
+            If objRdrUser IsNot Nothing AndAlso Not objRdrUser.IsClosed Then
                 objRdrUser.Close()
             End If
         End Try
@@ -115,7 +115,7 @@ Public Class MyIIdentity
             End If
         Catch ex As Exception
         Finally
-            If Not objRdrUser.IsClosed Then
+            If objRdrUser IsNot Nothing AndAlso Not objRdrUser.IsClosed Then
                 objRdrUser.Close()
             End If
         End Try

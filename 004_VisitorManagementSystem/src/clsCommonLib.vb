@@ -67,6 +67,8 @@ Public Class clsCommonLib
             If strField.Length > 0 Then
                 blnResult = True
             End If
+        Else
+            blnResult = True
         End If
         Return blnResult
     End Function
@@ -192,6 +194,12 @@ Public Class clsCommonLib
         Try
             strSQL = "Select * FROM sequenceidmastersim WHERE SIMCode_PK='" & ReQ(sPKCode) & "' AND SIMYear_PK = '" & Year(Now) & "'"
             dsTemp = objCon.DataAdapter(CommandType.Text, strSQL, "SeqID")
+            ' A code with no row for this year gets one counting from 0, so its first ID is 1.
+            If dsTemp.Tables("SeqID").Rows.Count = 0 Then
+                Dim arrPara(,) As Object = {{"pOrgCode", g_OrgCode}, {"pCode", sPKCode}, {"pYear", Year(Now).ToString}}
+                objCon.ExecuteScalar(True, CommandType.Text, "Insert Into sequenceidmastersim (OrgCode,SIMCode_PK,SIMLongDesc,SIMCurrentVal,SIMYear_PK) Values (:pOrgCode,:pCode,:pCode,'0',:pYear)", arrPara)
+                dsTemp = objCon.DataAdapter(CommandType.Text, strSQL, "SeqID")
+            End If
             'Increment Seq no and Update Sequence id table
             sCurVal = (CInt(dsTemp.Tables("SeqID").Rows(0)("SIMCurrentVal")) + 1).ToString
             If sCurVal = Nothing Then
@@ -228,6 +236,8 @@ Public Class clsCommonLib
         Try
             strSQL = "Select * FROM sequenceidmastersim WHERE SIMCode_PK='" & ReQ(sPKCode) & "' AND SIMYear_PK = '" & Year(Now) & "'"
             dsTemp = objCon.DataAdapter(CommandType.Text, strSQL, "SeqID")
+            ' A code with no row for this year has issued nothing to roll back.
+            If dsTemp.Tables("SeqID").Rows.Count = 0 Then Exit Sub
             sCurVal = (CInt(dsTemp.Tables("SeqID").Rows(0)("SIMCurrentVal")) - 1).ToString
             If sCurVal = Nothing Then
                 sCurVal = "1"
@@ -304,7 +314,7 @@ Public Class clsCommonLib
             End If
 
         Catch ex As Exception
-            If objRdr.HasRows Then
+            If objRdr IsNot Nothing AndAlso objRdr.HasRows Then
                 objRdr.Close()
             End If
         End Try
@@ -378,7 +388,7 @@ Public Class clsCommonLib
             fntFont = New Font(strFontName, strFontSize, FontStyle.Regular)
             dsFontPara.Dispose()
         Catch ex As Exception
-            dsFontPara.Dispose()
+            If dsFontPara IsNot Nothing Then dsFontPara.Dispose()
         End Try
         Return fntFont
 

@@ -121,6 +121,9 @@ Public Class frmMaterialDetails
     End Sub
 
     Private Sub dgv_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgv.CellValidating
+        ' An empty cell of the new-row placeholder is not checked, so moving through it or leaving
+        ' the grid does not lock the user in its cell.
+        If dgv.NewRowIndex = e.RowIndex AndAlso String.IsNullOrEmpty(CStr(e.FormattedValue)) Then Exit Sub
         If dgv.Columns(e.ColumnIndex).Name = "PurchaseOrder" Then
             ' A Nothing value is not treated as empty; only an empty string is rejected.
             If (Not e.FormattedValue Is Nothing) AndAlso _
@@ -156,7 +159,7 @@ Public Class frmMaterialDetails
         End If
         If dgv.Columns(e.ColumnIndex).Name = "Material" Then
             ' Material is not checked on the placeholder row, so moving through it does not lock
-            ' the user in the cell. The other columns have no such exception.
+            ' the user in the cell.
             If dgv.NewRowIndex <> dgv.CurrentRow.Index Then
                 If (Not e.FormattedValue Is Nothing) AndAlso _
                     (String.IsNullOrEmpty(e.FormattedValue.ToString())) Then
@@ -216,7 +219,8 @@ Public Class frmMaterialDetails
         If dgv.CurrentCell.ColumnIndex = 3 Then
             Dim cbo As DataGridViewComboBoxEditingControl = CType(e.Control, DataGridViewComboBoxEditingControl)
             cbo.SelectedIndex = -1
-            cbo.SelectedValue = 1
+            ' A unit already chosen stays selected; a row without one starts on unit 1.
+            If IsNothing(dgv.CurrentCell.Value) Then cbo.SelectedValue = 1 Else cbo.SelectedIndex = cbo.FindStringExact(dgv.CurrentCell.FormattedValue)
         End If
         If dgv.CurrentCell.ColumnIndex = 3 And _blnIsMaterialExist = True Then
             Dim cbo As DataGridViewComboBoxEditingControl = CType(e.Control, DataGridViewComboBoxEditingControl)

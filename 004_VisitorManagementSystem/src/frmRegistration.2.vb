@@ -304,6 +304,7 @@ Partial Public Class frmRegistration
         Dim f As New frmRegistration
         f.ForContractEmp = True
         f.ShowDialog()
+        f.Dispose()
         f = Nothing
         Me.Show()
     End Sub

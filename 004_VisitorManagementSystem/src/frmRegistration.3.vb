@@ -264,7 +264,7 @@ Partial Public Class frmRegistration
                     frm.VisitorPhoto = Me.picCapture.Image
 
                     frm.NoOfVisitors = strNoOfVisitors
-                    frm.CompId = cmbCompany.SelectedText.ToString
+                    frm.CompId = cmbCompany.Text
 
                     frm.ShowDialog()
                     frm.Dispose()
@@ -373,6 +373,7 @@ Partial Public Class frmRegistration
         frmMaterialDetails.MaterialDetails = _dtMaterialDetails
 
         frmMaterialDetails.ShowDialog()
+        frmMaterialDetails.Dispose()
         frmMaterialDetails = Nothing
     End Sub
 
@@ -389,8 +390,7 @@ Partial Public Class frmRegistration
 
             Dim strModem As String
 
-            ' If the Modem setting is missing, the exception is swallowed by the empty Catch and
-            ' no dialer is started.
+            ' If the Modem setting is missing, no dialer is started and the error is shown.
             strModem = ConfigurationSettings.AppSettings("Modem").ToString
 
             Dim strCellNo As String
@@ -430,7 +430,7 @@ Partial Public Class frmRegistration
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 End Class

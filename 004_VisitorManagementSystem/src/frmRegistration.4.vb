@@ -121,6 +121,7 @@ Partial Public Class frmRegistration
 
         Catch ex As Exception
             MsgBox("Error" + ex.ToString)
+            strNewFile = ""
         End Try
         Return strNewFile
     End Function
@@ -170,7 +171,7 @@ Partial Public Class frmRegistration
             ' A bound card list gives the selected item, and an unbound one gives whatever was
             ' typed.
             If cmbCardNumber.Items.Count > 0 Then
-                strCardNo = cmbCardNumber.SelectedItem.ToString()
+                strCardNo = cmbCardNumber.GetItemText(cmbCardNumber.SelectedItem)
             Else
                 strCardNo = cmbCardNumber.Text
             End If
@@ -325,7 +326,7 @@ Partial Public Class frmRegistration
                 Case DBTypeEnum.Oracle
                     If FromDate < CurrentDate Then
                         objCommon.ShowErrorMessage("From Date should be greater than or equal to " & CurrentDate.ToString("dd MMM yyyy"))
-                        DtpTo.Focus()
+                        DtpFrom.Focus()
                         blnValidateForm = False
                         Exit Sub
 

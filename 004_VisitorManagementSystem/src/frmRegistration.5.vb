@@ -149,6 +149,7 @@ Partial Public Class frmRegistration
                         imgFromFile = Image.FromFile(PhotoFilePath)
                         thumbCallBack = New Image.GetThumbnailImageAbort(AddressOf CallBackMethod)
                         im = imgFromFile.GetThumbnailImage(100, 100, thumbCallBack, IntPtr.Zero)
+                        imgFromFile.Dispose()
 
                         picCapture.Image = im
                     Else
@@ -333,6 +334,7 @@ Partial Public Class frmRegistration
                             Dim bmpImage As Image
                             bmpImage = Image.FromFile(PhotoFilePath)
                             r("Photo") = bmpImage.GetThumbnailImage(100, 100, thumbCallBack, IntPtr.Zero)
+                            bmpImage.Dispose()
                         Else
                             Dim bmpImage As Image
                             bmpImage = Nothing
@@ -588,7 +590,7 @@ Partial Public Class frmRegistration
             End If
 
         Catch ex As Exception
-
+            MsgBox("Function : PopulateAppointment " & ex.Message.ToString())
         End Try
 
 

@@ -178,6 +178,8 @@ Public Class frmVisitorPass5
 
         g1.ReleaseHdc(hdc1)
         g2.ReleaseHdc(hdc2)
+        g1.Dispose()
+        g2.Dispose()
 
         Return bmSnapshot
     End Function
@@ -211,7 +213,7 @@ Public Class frmVisitorPass5
         ' The logo file is named after CompId. For example, CompId "7" looks for 7.jpg in the
         ' CompanyLogo folder under the startup path. If no file is found, the designer's
         ' background logo stays visible.
-        Dim strLogoImg As String = System.Windows.Forms.Application.StartupPath + "\\CompanyLogo\\" + Me._strCompId + ".jpg"
+        Dim strLogoImg As String = IO.Path.Combine(System.Windows.Forms.Application.StartupPath, "CompanyLogo", Me._strCompId + ".jpg")
 
         If (IO.File.Exists(strLogoImg)) Then
             ' Image.FromFile keeps the file locked while the image is in use.
