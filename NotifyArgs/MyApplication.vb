@@ -15,7 +15,7 @@ Partial Class MyApplication
     ''' Every reply goes to this port on the sender's address.
     ''' </summary>
     Dim PORT As Integer = 6667
-    Private WithEvents taskbarNotifier3 As TaskBarNotifier
+    Private WithEvents taskbarNotifier As TaskBarNotifier
 
     <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
     Protected Overrides Sub OnCreateMainForm()
@@ -26,19 +26,19 @@ Partial Class MyApplication
         Dim myim As Image
         Dim myimByte() As Byte
 
-        taskbarNotifier3 = New RENRITRO.Notification.TaskBarNotifier
+        taskbarNotifier = New RENRITRO.Notification.TaskBarNotifier
 
 
-        taskbarNotifier3.SetBackgroundBitmap(My.Resources.test, Color.FromArgb(255, 0, 255))
-        taskbarNotifier3.SetCloseBitmap(My.Resources.close, Color.FromArgb(255, 0, 255), New System.Drawing.Point(280, 40))
-        taskbarNotifier3.TitleRectangle = New Rectangle(10, 160, 125, 20)
-        taskbarNotifier3.TitleRectangle1 = New Rectangle(135, 160, 125, 20)
-        taskbarNotifier3.TitleRectangle2 = New Rectangle(225, 160, 125, 20)
-        taskbarNotifier3.TextRectangle = New Rectangle(110, 65, 250, 55)
+        taskbarNotifier.SetBackgroundBitmap(My.Resources.test, Color.FromArgb(255, 0, 255))
+        taskbarNotifier.SetCloseBitmap(My.Resources.close, Color.FromArgb(255, 0, 255), New System.Drawing.Point(280, 40))
+        taskbarNotifier.TitleRectangle = New Rectangle(10, 160, 125, 20)
+        taskbarNotifier.TitleRectangle1 = New Rectangle(135, 160, 125, 20)
+        taskbarNotifier.TitleRectangle2 = New Rectangle(225, 160, 125, 20)
+        taskbarNotifier.TextRectangle = New Rectangle(110, 65, 250, 55)
         Dim str As String = ""
         Dim newstr As String
         Dim arr() As String
-        taskbarNotifier3.VisitorPhoto = Nothing
+        taskbarNotifier.VisitorPhoto = Nothing
         ' The photo is copied to bytes and the file image disposed, so the file is not held locked
         ' while the pop-up is open.
         myim = Image.FromFile("c:\\1.jpg")
@@ -57,7 +57,7 @@ Partial Class MyApplication
 
         newstr = "Visitor : " & arr(0) & vbCrLf & "Comp :  " & arr(1) & vbCrLf & "Mobile : " & arr(2)
 
-        With taskbarNotifier3
+        With taskbarNotifier
             .SenderIP = arr(3)
             .EmployeeName = arr(4)
             ' This is rebuilt from the bytes, not the file, and is Nothing if the bytes are not a
@@ -77,10 +77,10 @@ Partial Class MyApplication
             .KeepVisibleOnMouseOver = True
             .ReShowOnMouseOver = True
 
-            .Show("Send Immediately", "Send Later", "Dont Send", newstr, Integer.Parse("500"), Integer.Parse("30000000"), Integer.Parse("500"))
+            .Show("Send Immediately", "Send Later", "Dont Send", newstr, 500, 30000000, 500)
         End With
         ' With ShutDownStyle AfterMainFormCloses, closing the notifier ends the application.
-        MainForm = taskbarNotifier3
+        MainForm = taskbarNotifier
     End Sub
 
     'convert Byte array into image
@@ -143,29 +143,29 @@ Partial Class MyApplication
         Return False
     End Function
 
-    Private Sub Notifier_CloseButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier3.CloseButtonClick
+    Private Sub Notifier_CloseButtonClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier.CloseButtonClick
         Dim n As TaskBarNotifier = CType(sender, TaskBarNotifier)
         ' Only events from this window are acted on.
-        If n.Equals(taskbarNotifier3) Then
-            taskbarNotifier3.Close()
+        If n.Equals(taskbarNotifier) Then
+            taskbarNotifier.Close()
         End If
     End Sub
-    Private Sub Notifier_TitleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier3.TitleClick
+    Private Sub Notifier_TitleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier.TitleClick
         Dim n As TaskBarNotifier = CType(sender, TaskBarNotifier)
-        If n.Equals(taskbarNotifier3) Then
+        If n.Equals(taskbarNotifier) Then
 
             Dim data As String
 
-            data = "Employee : " & taskbarNotifier3.EmployeeName & vbCrLf & vbCrLf & taskbarNotifier3.ContentText & vbCrLf & vbCrLf & "Send Immediately"
+            data = "Employee : " & taskbarNotifier.EmployeeName & vbCrLf & vbCrLf & taskbarNotifier.ContentText & vbCrLf & vbCrLf & "Send Immediately"
 
             Try
                 ' Spaces become "~" to match the encoding of the incoming argument.
                 data = data.Replace(" ", "~")
-                Client.SendMessage(taskbarNotifier3.SenderIP, PORT, data)
+                Client.SendMessage(taskbarNotifier.SenderIP, PORT, data)
                 ' This is set only after a successful send, so a failed send leaves the button
                 ' enabled for a retry.
-                taskbarNotifier3.TitleClickEnabled = False
-                taskbarNotifier3.Close()
+                taskbarNotifier.TitleClickEnabled = False
+                taskbarNotifier.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Error Sending Files")
             End Try
@@ -173,20 +173,20 @@ Partial Class MyApplication
         End If
 
     End Sub
-    Private Sub Notifier_TitleClick2(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier3.TitleClick1
+    Private Sub Notifier_TitleClick1(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier.TitleClick1
         Dim n As TaskBarNotifier = CType(sender, TaskBarNotifier)
-        If n.Equals(taskbarNotifier3) Then
+        If n.Equals(taskbarNotifier) Then
 
             Dim data As String
 
-            data = "Employee: " & taskbarNotifier3.EmployeeName & vbCrLf & vbCrLf & taskbarNotifier3.ContentText & vbCrLf & vbCrLf & "Send After Next Instruction"
+            data = "Employee: " & taskbarNotifier.EmployeeName & vbCrLf & vbCrLf & taskbarNotifier.ContentText & vbCrLf & vbCrLf & "Send After Next Instruction"
 
             Try
                 data = data.Replace(" ", "~")
-                Client.SendMessage(taskbarNotifier3.SenderIP, PORT, data)
+                Client.SendMessage(taskbarNotifier.SenderIP, PORT, data)
                 ' Unlike the other replies, this one leaves the pop-up open; only this button is
                 ' disabled.
-                taskbarNotifier3.TitleClickEnabled1 = False
+                taskbarNotifier.TitleClickEnabled1 = False
 
 
             Catch ex As Exception
@@ -195,19 +195,19 @@ Partial Class MyApplication
 
         End If
     End Sub
-    Private Sub Notifier_TitleClick3(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier3.TitleClick2
+    Private Sub Notifier_TitleClick2(ByVal sender As Object, ByVal e As System.EventArgs) Handles taskbarNotifier.TitleClick2
         Dim n As TaskBarNotifier = CType(sender, TaskBarNotifier)
-        If n.Equals(taskbarNotifier3) Then
+        If n.Equals(taskbarNotifier) Then
 
             Dim data As String
 
-            data = "Employee: " & taskbarNotifier3.EmployeeName & vbCrLf & vbCrLf & taskbarNotifier3.ContentText & vbCrLf & vbCrLf & "Dont Send"
+            data = "Employee: " & taskbarNotifier.EmployeeName & vbCrLf & vbCrLf & taskbarNotifier.ContentText & vbCrLf & vbCrLf & "Dont Send"
 
             Try
                 data = data.Replace(" ", "~")
-                Client.SendMessage(taskbarNotifier3.SenderIP, PORT, data)
-                taskbarNotifier3.TitleClickEnabled2 = False
-                taskbarNotifier3.Close()
+                Client.SendMessage(taskbarNotifier.SenderIP, PORT, data)
+                taskbarNotifier.TitleClickEnabled2 = False
+                taskbarNotifier.Close()
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "Error Sending Files")
             End Try

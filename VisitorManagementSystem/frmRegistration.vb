@@ -99,7 +99,7 @@ Partial Public Class frmRegistration
     ''' Private keeps this notifier out of reach of other forms, while WithEvents still lets this
     ''' class bind its events with Handles clauses.
     ''' </summary>
-    Private WithEvents taskbarNotifier3 As TaskBarNotifier
+    Private WithEvents taskbarNotifier As TaskBarNotifier
 
 #Region "Properties"
     ''' <summary>
