@@ -127,11 +127,10 @@ Public Class frmMain
         Try
             Dim objAddr As TAPI3Lib.ITAddress
 
-            Dim m_objTAPI As New TAPI3Lib.TAPI
-            m_objTAPI.Initialize()
             ' Hang up shuts down the instance that was initialized.
-            objTAPI = m_objTAPI
-            objAddrs = m_objTAPI.Addresses
+            objTAPI = New TAPI3Lib.TAPI
+            objTAPI.Initialize()
+            objAddrs = objTAPI.Addresses
 
             Load_Modems()
             ' The modem index from the command line must be within the listed addresses, or the

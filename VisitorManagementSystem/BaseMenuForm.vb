@@ -5,9 +5,8 @@
 Public Class BaseMenuForm
 
     Private Sub BaseForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Replaces the designer's LightBlue with RGB(231, 243, 252). Each part must stay within 0
-        ' to 255 or the Byte conversion fails.
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(243, Byte), Integer), CType(CType(252, Byte), Integer))
+        ' Replaces the designer's LightBlue with RGB(231, 243, 252).
+        Me.BackColor = System.Drawing.Color.FromArgb(231, 243, 252)
         lblUserName.Text = "Admin"
         lblLocationD.Text = "RENRITRO Tech"
         ' The date is taken once, at load, in the current culture's short date format. It does not

@@ -44,7 +44,7 @@ Public Class frmMaterialDetails
     End Property
 
     Private Sub frmMaterialDetails_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(243, Byte), Integer), CType(CType(252, Byte), Integer))
+        Me.BackColor = System.Drawing.Color.FromArgb(231, 243, 252)
         ' Only units not marked deleted are offered.
         strSQL = "Select UOMID, DESCRIPTION FROM UOM WHERE DELETED='N' "
         objDS = objCon.DataAdapter(CommandType.Text, strSQL, "UOM")
@@ -314,28 +314,28 @@ Public Class frmMaterialDetails
             For Each objdgvr In dgv.Rows
                 If (Not objdgvr.IsNewRow) Then
                     If Not objdgvr.Cells("PurchaseOrder").Value = Nothing Then
-                        strPurchaseOrder = CStr(objdgvr.Cells("PurchaseOrder").Value.ToString())
+                        strPurchaseOrder = objdgvr.Cells("PurchaseOrder").Value.ToString()
                     End If
                     If Not strPurchaseOrder.Equals(String.Empty) Then
                         objdr = MaterialDetails.NewRow()
                         ' The item number is the grid position plus one. For example, the third
                         ' row gets 3.
                         objdr.Item("ItemSrNo") = objdgvr.Index + 1
-                        objdr.Item("PurchaseOrder") = CStr(objdgvr.Cells("PurchaseOrder").Value.ToString())
+                        objdr.Item("PurchaseOrder") = objdgvr.Cells("PurchaseOrder").Value.ToString()
 
                         If objdgvr.Cells("PurchaseOrder").Value.Equals(String.Empty) Then
                             MsgBox("Purchase Order Number Can not be blank")
                             GoTo SkipMaterialDetails
                         End If
 
-                        objdr.Item("DCInvoice") = CStr(objdgvr.Cells("DCInvoice").Value.ToString())
+                        objdr.Item("DCInvoice") = objdgvr.Cells("DCInvoice").Value.ToString()
 
                         If objdgvr.Cells("DCInvoice").Value.Equals(String.Empty) Then
                             MsgBox("DCInvoice Number Can not be blank")
                             GoTo SkipMaterialDetails
                         End If
 
-                        objdr.Item("Material") = CStr(objdgvr.Cells("Material").Value.ToString())
+                        objdr.Item("Material") = objdgvr.Cells("Material").Value.ToString()
 
                         ' This is the UOMID (the combo's ValueMember) of the unit the cell shows,
                         ' not the description, which is all that the cell holds under Mono. It is
@@ -344,7 +344,7 @@ Public Class frmMaterialDetails
                             If objUOM("DESCRIPTION").Equals(objdgvr.Cells("UOM").FormattedValue) Then objdr.Item("UOM") = objUOM("UOMID")
                         Next
 
-                        objdr.Item("Quantity") = CStr(objdgvr.Cells("Quantity").Value.ToString())
+                        objdr.Item("Quantity") = objdgvr.Cells("Quantity").Value.ToString()
 
                         _dtMaterialDetails.Rows.Add(objdr)
                     End If
@@ -395,10 +395,10 @@ SkipMaterialDetails:
                         Dim objrow As New DataGridViewRow
                         objrow.CreateCells(dgv)
 
-                        objrow.Cells(0).Value = CStr(.Item("PurchaseOrder").ToString())
-                        objrow.Cells(1).Value = CStr(.Item("DCInvoice").ToString())
-                        objrow.Cells(2).Value = CStr(.Item("Material").ToString())
-                        objrow.Cells(4).Value = CStr(.Item("Quantity").ToString())
+                        objrow.Cells(0).Value = .Item("PurchaseOrder").ToString()
+                        objrow.Cells(1).Value = .Item("DCInvoice").ToString()
+                        objrow.Cells(2).Value = .Item("Material").ToString()
+                        objrow.Cells(4).Value = .Item("Quantity").ToString()
                         dgv.Rows.Add(objrow)
 
                         ' Selecting the UOM cell and starting then ending an edit makes

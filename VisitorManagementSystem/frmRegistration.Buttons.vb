@@ -60,9 +60,6 @@ Partial Public Class frmRegistration
 
 #Region "Save_Button_Click"
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
-        Dim objCon As DBProvider
-        objCon = modCommon.objCon
-
         Try
 
             ' Combo values are checked before any form value is read. A failure here leaves the
@@ -217,7 +214,7 @@ Partial Public Class frmRegistration
                             ' With no captured photo, noimage.jpg from the startup folder is sent
                             ' instead. If that file is missing, FromFile throws, and the error is
                             ' shown by the handler below.
-                            If Not CType(picCapture.Image, Bitmap) Is Nothing Then
+                            If picCapture.Image IsNot Nothing Then
                                 Client.pctImage = picCapture.Image
                             Else
 
@@ -242,9 +239,7 @@ Partial Public Class frmRegistration
 
                 If p_blnPrintPass = True Then
 
-                    Dim frm As New frmVisitorPass5
-
-                    frm = frmVisitorPass5
+                    Dim frm As frmVisitorPass5 = frmVisitorPass5
 
                     frm.SrNo = strSrNo
                     frm.VisitorName = strFirstName

@@ -55,7 +55,7 @@ Partial Public Class frmRegistration
     Private Sub frmRegistration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Requires cmbCategory to hold at least one item, or setting index 0 throws.
         cmbCategory.SelectedIndex = 0
-        Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(231, Byte), Integer), CType(CType(243, Byte), Integer), CType(CType(252, Byte), Integer))
+        Me.BackColor = System.Drawing.Color.FromArgb(231, 243, 252)
         pnlStrip.Visible = False
 
         Me.Text = Me.Text + " " + p_strFormName

@@ -177,7 +177,7 @@ Partial Public Class frmRegistration
             End If
             strEmpCode = txtEmpCode.Text.Trim.Replace("'", "''")
             strEmpName = txtEmpName.Text.Trim.Replace("'", "''")
-            strPurpose = cmbPurpose.Text.ToString
+            strPurpose = cmbPurpose.Text
             strRemark1 = txtRemark1.Text.Trim.Replace("'", "''")
             strRemark2 = txtRemark2.Text.Trim().Replace("'", "''")
             ' SelectedItem is used, so these three combos must have a selection or this throws.
@@ -304,7 +304,7 @@ Partial Public Class frmRegistration
             txtVisitorCompany.Focus()
             blnValidateForm = False
             Exit Sub
-        ElseIf p_blnPhotoIDRequired = True AndAlso CType(picCapture.Image, Bitmap) Is Nothing Then
+        ElseIf p_blnPhotoIDRequired = True AndAlso picCapture.Image Is Nothing Then
             objCommon.ShowErrorMessage("Please capture image")
             BtnCapture.Focus()
             blnValidateForm = False
@@ -318,7 +318,7 @@ Partial Public Class frmRegistration
 
             ' Both dates are reduced to short date strings, so the comparison ignores the time and
             ' a From date of today passes.
-            FromDate = CType(DtpFrom.Value, Date).ToShortDateString
+            FromDate = DtpFrom.Value.ToShortDateString
 
             CurrentDate = CType(objCommon.GetDatabaseDate(), Date).ToShortDateString
             ' The date range checks run only on Oracle. The MSSQL branch checks nothing.

@@ -25,7 +25,6 @@ Partial Public Class frmRegistration
     Sub setLastVisitDetails()
         Dim dsVisit As New DataSet
 
-        Dim objCon As DBProvider = modCommon.objCon
         Try
             ' The colour is reset before the lookup so that the pink from a previously shown
             ' blacklisted visitor does not remain when this visitor is not blacklisted or has no
@@ -447,8 +446,6 @@ Partial Public Class frmRegistration
     ''' and id go through Convert.ToString, which gives "" for Nothing.
     ''' </summary>
     Private Sub UpdateVisitor()
-        Dim objCon As DBProvider = modCommon.objCon
-
         strSQL = " UPDATE visitormst SET " & _
                     "Name = :vname," & _
                     "Gender = :vgender," & _
@@ -485,7 +482,6 @@ Partial Public Class frmRegistration
         objCon.ExecuteScalar(True, CommandType.Text, strSQL, arrVisitor)
 
         Dim bytes() As Byte = imageToByteArray(picCapture.Image)
-        Dim arrParam(,) As Object
         ' This is an UPDATE only, so a visitor without a visitorbiometric row gets no photo saved
         ' and the statement changes zero rows.
         strSQL = "UPDATE visitorbiometric set PHOTO = :photo1 where visitorid = :vvisitorid"
@@ -494,9 +490,8 @@ Partial Public Class frmRegistration
         arr(0, 1) = bytes
         arr(1, 0) = "vvisitorid"
         arr(1, 1) = Convert.ToString(strVisitorId)
-        arrParam = arr
 
-        objCon.ExecuteScalar(True, CommandType.Text, strSQL, arrParam)
+        objCon.ExecuteScalar(True, CommandType.Text, strSQL, arr)
 
     End Sub
 
@@ -601,7 +596,7 @@ Partial Public Class frmRegistration
         ' MySQL treats a backslash in a string literal as an escape, so it is doubled there.
         ' Oracle does not, so it is left as is. For example, O'Neil\ becomes O''Neil\\ on MySQL
         ' and O''Neil\ on Oracle.
-        If modCommon.g_DbType = CStr(DBTypeEnum.MySQL) Then
+        If modCommon.g_DbType = DBTypeEnum.MySQL Then
             strValue = Replace(strValue, "\", "\\")
         End If
         Return Replace(strValue, "'", "''")
