@@ -181,10 +181,10 @@ Public Class MenuForm
         Dim drFormName As System.Data.Common.DbDataReader = Nothing
 
         Select Case g_DbType
-            Case 1
+            Case DBTypeEnum.Access
 
                 strSQL = "SELECT EMPLOYEEID as EMPID FROM USERMASTERUSM WHERE ucase(USMUSERID)='" & g_UserId.ToUpper.Replace("'", "''") & "'"
-            Case 3
+            Case DBTypeEnum.MySQL
 
                 strSQL = "SELECT ifnull(EMPLOYEEID,'') as EMPID FROM USERMASTERUSM WHERE UPPER(USMUSERID)='" & g_UserId.ToUpper.Replace("'", "''") & "'"
         End Select

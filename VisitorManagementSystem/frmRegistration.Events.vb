@@ -191,9 +191,8 @@ Partial Public Class frmRegistration
     End Sub
 
     Private Sub DGVisitor_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DGVisitor.KeyPress
-        ' 13 is Enter, 27 is Escape and 9 is Tab. Enter picks the saved row; the other two only
-        ' close the list.
-        If Asc(e.KeyChar) = 13 Then
+        ' Enter picks the saved row; Escape and Tab only close the list.
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' Column 1 must exist; setting CurrentCell also makes the saved row current before its
             ' Id is read.
             DGVisitor.CurrentCell = DGVisitor.Rows(VisitorRecordSelect).Cells(1)
@@ -201,10 +200,10 @@ Partial Public Class frmRegistration
             strVisitorId = DGVisitor.CurrentRow.Cells("Id").Value.ToString
             setLastVisitDetails()
             cmbPurpose.Focus()
-        ElseIf Asc(e.KeyChar) = 27 Then
+        ElseIf Asc(e.KeyChar) = Keys.Escape Then
             DGVisitor.Visible = False
         End If
-        If Asc(e.KeyChar) = 9 Then
+        If Asc(e.KeyChar) = Keys.Tab Then
             DGVisitor.Visible = False
         End If
 
