@@ -4,7 +4,7 @@
 ''' </summary>
 Public Class BaseMenuForm
 
-    Private Sub BaseForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub BaseMenuForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Replaces the designer's LightBlue with RGB(231, 243, 252).
         Me.BackColor = System.Drawing.Color.FromArgb(231, 243, 252)
         lblUserName.Text = "Admin"

@@ -18,7 +18,7 @@ Public Class MenuForm
     Dim isLastPage As Boolean
     'main form load
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MenuForm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         objCon = New DBProvider()
         objCon.EstablishFactoryConnection()
         LoginForm.ShowDialog()
@@ -38,7 +38,7 @@ Public Class MenuForm
 
     End Sub
 
-    Private Sub Form1_Dispose(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+    Private Sub MenuForm_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
         If Not objCon.Equals(Nothing) Then
             objCon.CloseFactoryConnection()
         End If
