@@ -1,7 +1,7 @@
 Imports System.Security.Cryptography
 Imports VisitorManagementSystem
 
-''' <summary>004's public classes on the shipped schema (V15).</summary>
+''' <summary>The visitor management system's public classes on the shipped schema.</summary>
 Public Class PublicClassesTests
     Implements IDisposable
 

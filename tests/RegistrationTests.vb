@@ -1,6 +1,6 @@
 Imports VisitorManagementSystem
 
-''' <summary>The Visit Details screen's jobs (V4-V14), as the menu opens it.</summary>
+''' <summary>The Visit Details screen's jobs, as the menu opens it.</summary>
 Public Class RegistrationTests
     Implements IDisposable
 

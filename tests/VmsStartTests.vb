@@ -1,6 +1,6 @@
 Imports VisitorManagementSystem
 
-''' <summary>Start, login and the menu (V1-V3).</summary>
+''' <summary>Start, login and the menu.</summary>
 Public Class VmsStartTests
     Implements IDisposable
 
